@@ -1,0 +1,56 @@
+Partial Class TelMain
+    Inherits TORTERIO.PlugInLib.AbstractPlugInUC
+
+    Friend WithEvents tbHauptkabel As TextBox
+    Friend WithEvents tbPaar1 As TextBox
+    Friend WithEvents tbPost As TextBox
+    Friend WithEvents tbPaar2 As TextBox
+    Friend WithEvents tbVerteilerkabel3 As TextBox
+    Friend WithEvents tbPaar3 As TextBox
+    Friend WithEvents lbTuerschildEnd As Label
+    Friend WithEvents lbRaumbuchEnd As Label
+    Friend WithEvents lbTuerschildVerteiler As Label
+    Friend WithEvents lbRaumbuchVerteiler As Label
+    Friend WithEvents cbVerteilerkabel As ComboBox
+    Friend WithEvents pbEquEdit As PictureBox
+    Friend WithEvents pbApparateEdit As PictureBox
+    Friend WithEvents pbKabelEdit As PictureBox
+    Friend WithEvents cmdSave As Button
+    Friend WithEvents TableLayoutPanel6 As TableLayoutPanel
+    Friend WithEvents llbPersonEntfernen As LinkLabel
+    Friend WithEvents llbNeuanlage As LinkLabel
+    Friend WithEvents llbPerson As LinkLabel
+    Friend WithEvents llbPersonAndKlappe As LinkLabel
+    Friend WithEvents tlpBelegungsdaten As TableLayoutPanel
+    Friend WithEvents Label38 As Label
+    Friend WithEvents Label39 As Label
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Label40 As Label
+    Friend WithEvents Label41 As Label
+    Friend WithEvents lbTuerschild As Label
+    Friend WithEvents Label42 As Label
+    Friend WithEvents lbRaumbuchnr As Label
+    Friend WithEvents Label43 As Label
+    Friend WithEvents lbRkvId As Label
+    Friend WithEvents lbWarnung As Label
+    Friend WithEvents tabPanHeader As TableLayoutPanel
+    Friend WithEvents llbKlappeAllgRaum As LinkLabel
+    Friend WithEvents ckBesprraum As CheckBox
+    Friend WithEvents Label44 As Label
+    Friend WithEvents cbAnlagen As ComboBox
+    Friend WithEvents pbAnlageEdit As PictureBox
+    Friend WithEvents llbklappe As LinkLabel
+    Friend WithEvents cmdImpExp As Button
+    Friend WithEvents cmdPrintDb As Button
+    Friend WithEvents llbFreierLeitungsweg As LinkLabel
+    Friend WithEvents llbKlappeEntfernen As LinkLabel
+    Friend WithEvents lbPersonen As ListBox
+    Friend WithEvents cmbSuchKriterium As ComboBox
+    Friend WithEvents tbSuchText As TextBox
+    Friend WithEvents Label45 As Label
+    Friend WithEvents llbChangeKlappe As LinkLabel
+    Friend WithEvents lbVerteilerkabel2 As Label
+    Friend WithEvents tbVerteilerkabel2 As TextBox
+    Friend WithEvents cmdDatenabgleich As Button
+    Friend WithEvents hlp As TORTERIO.BLL.TORTERIOHelpProvider
+End Class
