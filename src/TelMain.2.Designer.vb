@@ -1,5 +1,5 @@
 Partial Class TelMain
-    Inherits ISH.PlugInLib.AbstractPlugInUC
+    Inherits TORTERIO.PlugInLib.AbstractPlugInUC
 
     Friend WithEvents colDelete As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents panTop As System.Windows.Forms.Panel

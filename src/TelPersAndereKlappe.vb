@@ -1,10 +1,10 @@
 Imports System.Data.SqlClient
-Imports ISH.PlugInLib
-Imports ISH.XMLStructure
-Imports ISH.Struct
+Imports TORTERIO.PlugInLib
+Imports TORTERIO.XMLStructure
+Imports TORTERIO.Struct
 Imports DRARALIOSecure
 Public Class TelPersAndereKlappe
-    Private m_datasource As ISH.XMLStructure.ISHDataSource
+    Private m_datasource As TORTERIO.XMLStructure.TORTERIODataSource
     Private m_SecPolicy As DRARALIOSecurityPolicy
     Private m_aktuellePer As String = ""
     Private m_aktuellePnr As String = ""
@@ -12,7 +12,7 @@ Public Class TelPersAndereKlappe
     Private m_AnlageName As String = ""
     Private m_AnlageId As Integer
 
-    Sub New(ByVal Datasource As ISH.XMLStructure.ISHDataSource, ByVal VName As String, ByVal NName As String, _
+    Sub New(ByVal Datasource As TORTERIO.XMLStructure.TORTERIODataSource, ByVal VName As String, ByVal NName As String, _
              ByVal pnr As String, ByVal hauptnr As String, ByVal anlagename As String, anlageid As Integer)
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()
@@ -23,7 +23,7 @@ Public Class TelPersAndereKlappe
         m_AnlageName = anlagename
         m_AnlageId = anlageid
 
-        CType(hlp, ISH.BLL.ISHHelpProvider).InitializeHelpNamespaceFromType(GetType(TelMain))
+        CType(hlp, TORTERIO.BLL.TORTERIOHelpProvider).InitializeHelpNamespaceFromType(GetType(TelMain))
 
     End Sub
 
@@ -115,7 +115,7 @@ Public Class TelPersAndereKlappe
 
 
     Private Sub cmdHelp_Click(sender As Object, e As EventArgs) Handles cmdHelp.Click
-        ISH.PlugInLib.PlugInManager.ShowHelp(Me, "ms-its:hilfesystem.chm::/Telefonwartung.chm::/Telefonwartung.htm#TelZuweisung")
+        TORTERIO.PlugInLib.PlugInManager.ShowHelp(Me, "ms-its:hilfesystem.chm::/Telefonwartung.chm::/Telefonwartung.htm#TelZuweisung")
     End Sub
 
 End Class

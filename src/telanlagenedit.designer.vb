@@ -38,12 +38,12 @@ Partial Class telAnlagenEdit
         Me.tbanlagename = New System.Windows.Forms.TextBox()
         Me.cmdAddAnlagen = New System.Windows.Forms.Button()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
-        Me.dgAnlagen = New ISH.ISH_DataGridView()
+        Me.dgAnlagen = New TORTERIO.TORTERIO_DataGridView()
         Me.colAnlageName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colDelAnlage = New System.Windows.Forms.DataGridViewImageColumn()
         Me.DataGridViewTextBoxColumn10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colAnlageId = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.dgLiegenschaft = New ISH.ISH_DataGridView()
+        Me.dgLiegenschaft = New TORTERIO.TORTERIO_DataGridView()
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
         Me.cmdExit = New System.Windows.Forms.Button()
         Me.cmdSave = New System.Windows.Forms.Button()
@@ -115,7 +115,7 @@ Partial Class telAnlagenEdit
         'Panel2
         '
         Me.Panel2.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel2.BackColor = Global.ISH.ISH_Theming.Theming.CurrentTheme.AccentColor
+        Me.Panel2.BackColor = Global.TORTERIO.TORTERIO_Theming.Theming.CurrentTheme.AccentColor
         Me.TableLayoutPanel1.SetColumnSpan(Me.Panel2, 4)
         Me.Panel2.Location = New System.Drawing.Point(8, 33)
         Me.Panel2.Name = "Panel2"
@@ -125,7 +125,7 @@ Partial Class telAnlagenEdit
         'Panel1
         '
         Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel1.BackColor = Global.ISH.ISH_Theming.Theming.CurrentTheme.AccentColor
+        Me.Panel1.BackColor = Global.TORTERIO.TORTERIO_Theming.Theming.CurrentTheme.AccentColor
         Me.TableLayoutPanel1.SetColumnSpan(Me.Panel1, 4)
         Me.Panel1.Controls.Add(Me.Panel3)
         Me.Panel1.Location = New System.Drawing.Point(8, 518)
@@ -138,7 +138,7 @@ Partial Class telAnlagenEdit
         Me.Panel3.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel3.BackColor = Global.ISH.ISH_Theming.Theming.CurrentTheme.AccentColor
+        Me.Panel3.BackColor = Global.TORTERIO.TORTERIO_Theming.Theming.CurrentTheme.AccentColor
         Me.Panel3.Location = New System.Drawing.Point(0, 0)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(618, 1)
@@ -342,7 +342,7 @@ Partial Class telAnlagenEdit
         'Panel4
         '
         Me.Panel4.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel4.BackColor = Global.ISH.ISH_Theming.Theming.CurrentTheme.AccentColor
+        Me.Panel4.BackColor = Global.TORTERIO.TORTERIO_Theming.Theming.CurrentTheme.AccentColor
         Me.TableLayoutPanel1.SetColumnSpan(Me.Panel4, 4)
         Me.Panel4.Location = New System.Drawing.Point(8, 73)
         Me.Panel4.Name = "Panel4"
@@ -419,12 +419,12 @@ Partial Class telAnlagenEdit
     Friend WithEvents cmdSave As System.Windows.Forms.Button
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents cmdAddAnlagen As System.Windows.Forms.Button
-    Friend WithEvents dgAnlagen As ISH.ISH_DataGridView
+    Friend WithEvents dgAnlagen As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents colAnlageName As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colDelAnlage As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colAnlageId As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgLiegenschaft As ISH.ISH_DataGridView
+    Friend WithEvents dgLiegenschaft As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents lbAnlagename As System.Windows.Forms.Label
     Friend WithEvents colCkbox As System.Windows.Forms.DataGridViewCheckBoxColumn

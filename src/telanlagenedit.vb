@@ -1,14 +1,14 @@
-Imports ISH.XMLStructure
+Imports TORTERIO.XMLStructure
 
 Public Class telAnlagenEdit
-    Private m_datasource As ISHDataSource
+    Private m_datasource As TORTERIODataSource
     Private m_AnlagenID As Object
     Private m_datatable As DataTable
     Private m_datatableZuweisung As DataTable
     Private m_LastSelected_Id As Integer = -1
     Private m_FirstVisibleRowIndex As Integer = -1
 
-    Public Sub New(ByVal datasource As ISHDataSource, ByVal anlagenid As String)
+    Public Sub New(ByVal datasource As TORTERIODataSource, ByVal anlagenid As String)
         InitializeComponent()
 
         m_datasource = datasource

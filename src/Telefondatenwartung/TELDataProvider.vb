@@ -1,14 +1,14 @@
-Imports ISH
-Imports ISH.XMLStructure
-Imports ISH.PlugInLib
+Imports TORTERIO
+Imports TORTERIO.XMLStructure
+Imports TORTERIO.PlugInLib
 
 
 Namespace Telefondatenwartung
 Public Class TELDataProvider
-    Implements ISH.XMLStructure.IElementsDataProvider
+    Implements TORTERIO.XMLStructure.IElementsDataProvider
 
     Private m_PManager As PlugInManager
-    Private m_ds As XMLStructure.ISHDataSource
+    Private m_ds As XMLStructure.TORTERIODataSource
     Private Const Category As String = "Telefondaten"
 
     Public Sub New()
@@ -19,7 +19,7 @@ Public Class TELDataProvider
     ''' PublishAll needs both the manager and the data source. The parameterless constructor leaves
     ''' both Nothing.
     ''' </summary>
-    Public Sub New(ByVal PManager As PlugInManager, ds As XMLStructure.ISHDataSource)
+    Public Sub New(ByVal PManager As PlugInManager, ds As XMLStructure.TORTERIODataSource)
         Me.New
         m_PManager = PManager
         m_ds = ds
@@ -31,7 +31,7 @@ Public Class TELDataProvider
         End Get
     End Property
 
-    Public ReadOnly Property ProvidedName() As String Implements ISH.XMLStructure.IElementsDataProvider.ProvidedName
+    Public ReadOnly Property ProvidedName() As String Implements TORTERIO.XMLStructure.IElementsDataProvider.ProvidedName
         Get
             Return "Telefonwartung"
         End Get
@@ -53,7 +53,7 @@ Public Class TELDataProvider
     Public Function PublishAll(ByVal Doc As XMLDocument.XMLDoc) As Integer Implements IElementsDataProvider.PublishAll
 
         Try
-            Dim objectIds() As String = ISH.BLL.Common.ObjectKeyProvider.GetFloorIds_FromROOMs_Arr(Doc)
+            Dim objectIds() As String = TORTERIO.BLL.Common.ObjectKeyProvider.GetFloorIds_FromROOMs_Arr(Doc)
             If objectIds Is Nothing Then
                 Return Nothing
             End If
@@ -61,7 +61,7 @@ Public Class TELDataProvider
             For Each id As String In objectIds
                 ' Only floors whose inherited policy for this provider allows reading are
                 ' collected.
-                If LROOESecurityProvider.GetInheritedSecPolicyProjectDependend(Me.ProvidedName, id).AllowRead() Then
+                If DRARALIOSecurityProvider.GetInheritedSecPolicyProjectDependend(Me.ProvidedName, id).AllowRead() Then
                     allowedIds = allowedIds & "'" & id & "',"
                 End If
                 allowedIds = allowedIds.TrimEnd(CChar(Chr(44)))
@@ -103,10 +103,10 @@ Public Class TELDataProvider
 
     End Function
 
-    Public Function PublishData(data As IList) As Integer Implements ISH.XMLStructure.IElementsDataProvider.PublishData
+    Public Function PublishData(data As IList) As Integer Implements TORTERIO.XMLStructure.IElementsDataProvider.PublishData
         Dim oldObjectKey As String
         Dim ObjectKey As String
-        Dim vals As New Dictionary(Of String, ISH.PropertyValue)
+        Dim vals As New Dictionary(Of String, TORTERIO.PropertyValue)
         Dim prop As PropertyValue
         Dim count As Integer = 0
         If m_oldData IsNot Nothing Then
@@ -139,7 +139,7 @@ Public Class TELDataProvider
                 ' count so the dictionary keys stay unique.
                 If oldObjectKey <> ObjectKey Then
                     PubishReverse(vals, oldObjectKey)
-                    vals = New Dictionary(Of String, ISH.PropertyValue)
+                    vals = New Dictionary(Of String, TORTERIO.PropertyValue)
                     count = 0
                     prop = New PropertyValue("TELVertRBNR", R.Item("RBNR_Vert").ToString, "Verteiler Raumbuchnummer", Category, "", GetType(String).FullName)
                     vals.Add(prop.Name, prop)
@@ -169,7 +169,7 @@ Public Class TELDataProvider
 
     End Function
 
-    Private Sub PubishReverse(vals As Dictionary(Of String, ISH.PropertyValue), Key As String)
+    Private Sub PubishReverse(vals As Dictionary(Of String, TORTERIO.PropertyValue), Key As String)
         Dim lst As New List(Of PropertyValue)
         For Each val As PropertyValue In vals.Values
             lst.Add(val)
@@ -201,13 +201,13 @@ Public Class TELDataProvider
         End Get
     End Property
 
-    ReadOnly Property SupportsPulishAll As Boolean Implements ISH.XMLStructure.IElementsDataProvider.SupportsPulishAll
+    ReadOnly Property SupportsPulishAll As Boolean Implements TORTERIO.XMLStructure.IElementsDataProvider.SupportsPulishAll
         Get
             Return True
         End Get
     End Property
 
-    ReadOnly Property SupportsQuery As Boolean Implements ISH.XMLStructure.IElementsDataProvider.SupportsQuery
+    ReadOnly Property SupportsQuery As Boolean Implements TORTERIO.XMLStructure.IElementsDataProvider.SupportsQuery
         Get
             Return False
         End Get

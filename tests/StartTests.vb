@@ -1,0 +1,38 @@
+Imports DRARALIOSecure
+Imports Xunit
+
+''' <summary>The start: TelMain in the host's window, its installations and the read-only layout.</summary>
+Public Class StartTests
+    Implements IDisposable
+
+    Public Sub New()
+        Db.Reset()
+        DRARALIOSecurityProvider.Access = "write"
+    End Sub
+
+    <Fact>
+    Public Sub LoadFillsInstallationsAndKeepsTheChosenOneForTheNextStart()
+        Using form As Form = StartTelMain()
+            Dim anlagen = Find(Of ComboBox)(form, "cbAnlagen")
+            Assert.Equal({"Außenstelle", "Zentrale"}, DirectCast(anlagen.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("anlagename").ToString()))
+            anlagen.SelectedValue = 2
+        End Using
+        Using form As Form = StartTelMain()
+            Assert.Equal("Außenstelle", Find(Of ComboBox)(form, "cbAnlagen").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadOnlyPolicyHidesEditing()
+        DRARALIOSecurityProvider.Access = "read"
+        Using form As Form = StartTelMain()
+            For Each name As String In {"pbAnlageEdit", "pbEquEdit", "pbKabelEdit", "pbApparateEdit", "cmdSave", "cmdImpExp"}
+                Assert.False(Find(Of Control)(form, name).Visible, name)
+            Next
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DRARALIOSecurityProvider.Access = "write"
+    End Sub
+End Class
