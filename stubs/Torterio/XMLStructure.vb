@@ -14,8 +14,12 @@ Namespace Global.TORTERIO.XMLStructure
 
         Public Shared Property ActiveProject As New XMLProject
 
-        ''' <summary>The data source of that name; its connection string is the host setting of the same name.</summary>
+        ''' <summary>
+        ''' The data source of that name; its connection string is the host setting of the same name.
+        ''' An empty name (as Mono's settings store a default string) is the host's DataSource.
+        ''' </summary>
         Public Function GetDataSource(ByVal name As String) As TORTERIODataSource
+            If String.IsNullOrWhiteSpace(name) Then name = HostSettings.Value("DataSource")
             If Not m_Sources.ContainsKey(name) Then
                 Dim connection As String = HostSettings.Value(name)
                 If connection Is Nothing Then Throw New ArgumentException("Keine Datenquelle: " & name)
