@@ -73,7 +73,7 @@ Public Class TelKabelEdit
             ' never listed.
             sqlString = sqlString & " where VERT_VERTEILERNR >'' " & filter
             ' m_AnlageID is an Integer, so only digits are joined into the statement.
-            sqlString = sqlString & "and t_umnt_verteiler.anlageid=" & m_AnlageID & " ORDER BY T_UMNT_VERTeiler.VERT_VerteilerNr, T_UMNT_VERTeiler.VERT_Kabel, T_UMNT_VERTeiler.VERT_InsertTyp, T_UMNT_VERTeiler.VERT_Insert "
+            sqlString = sqlString & " and t_umnt_verteiler.anlageid=" & m_AnlageID & " ORDER BY T_UMNT_VERTeiler.VERT_VerteilerNr, T_UMNT_VERTeiler.VERT_Kabel, T_UMNT_VERTeiler.VERT_InsertTyp, T_UMNT_VERTeiler.VERT_Insert "
 
             command.CommandText = sqlString
             ' The connection must already be open here, because RunCommandQuery does not open it.
@@ -94,19 +94,24 @@ Public Class TelKabelEdit
     End Sub
     Private Sub LoadFilter()
         Try
+            ' Filling the combos raises their handlers, which overwrite both fields, so the values
+            ' passed in are kept first.
+            Dim verteilerNr As String = m_VerteilerNr
+            Dim verteilerKabel As String = m_VerteilerKabel
             m_datasource.OpenConnection()
 
             loadVerteilerKabel()
             loadVerteilerNr()
 
             ' Changing the selection raises the combo's SelectedIndexChanged handler, which reads
-            ' both combos again and reloads data.
-            If (m_VerteilerKabel IsNot Nothing) Then
-                cbKabel.SelectedValue = m_VerteilerKabel
+            ' both combos again and reloads data. The distributor comes first, because its handler
+            ' refills the cable list.
+            If (verteilerNr IsNot Nothing) Then
+                cbVerteilerNr.SelectedValue = verteilerNr
             End If
 
-            If (m_VerteilerNr IsNot Nothing) Then
-                cbVerteilerNr.SelectedValue = m_VerteilerNr
+            If (verteilerKabel IsNot Nothing) Then
+                cbKabel.SelectedValue = verteilerKabel
             End If
 
             m_datasource.CloseConnection()
@@ -262,7 +267,7 @@ Public Class TelKabelEdit
             m_datasource.OpenConnection()
             Dim sql As String = "update t_umnt_verteiler set vert_kabel=@kabel, "
             sql = sql & " vert_verteilernr=@verteilernr,vert_rbnrverteiler=@rbnrVerteiler,vert_panell=@panell, vert_inserttyp=@inserttyp, vert_insert=@insert,vert_rbnr=@rbnr"
-            sql = sql & " where vert_kabel=@saveK_alt and vert_verteilernr=@saveV_alt and vert_inserttyp=@saveIT_alt and vert_insert=@saveI_alt and analgeid=" & m_AnlageID
+            sql = sql & " where vert_kabel=@saveK_alt and vert_verteilernr=@saveV_alt and vert_inserttyp=@saveIT_alt and vert_insert=@saveI_alt and anlageid=" & m_AnlageID
             Dim cmd As IDbCommand = m_datasource.Connection.CreateCommand()
 
             'jede Datenzeile der DataTable durchsuchen

@@ -99,11 +99,21 @@ Public Class Dialogs
         Return Me
     End Function
 
-    ''' <summary>The next dialog is handed to this action, which must close it.</summary>
+    ''' <summary>The next dialog is handed to this action; it is closed afterwards if still open.</summary>
     Public Function Dialog(ByVal action As Action(Of Form)) As Dialogs
-        m_Answers.Enqueue(action)
+        m_Answers.Enqueue(Sub(f)
+                              Try
+                                  action(f)
+                              Catch ex As Exception
+                                  Errors.Add(ex)
+                              End Try
+                              If f.Visible Then f.Close()
+                          End Sub)
         Return Me
     End Function
+
+    ''' <summary>What the dialog actions threw.</summary>
+    Public ReadOnly Property Errors As New List(Of Exception)
 
     Public ReadOnly Property Pending As Integer
         Get
@@ -131,8 +141,9 @@ Public Class Dialogs
         Next
     End Sub
 
+    ''' <summary>The timer stays: a window that opens later is closed as unexpected, so no test waits on it.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        m_Timer.Dispose()
+        m_Answers.Clear()
     End Sub
 End Class
 
@@ -165,9 +176,22 @@ Public Module Ui
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
+    ''' <summary>A click on a control that has no PerformClick (picture box, hidden button).</summary>
+    Public Sub ClickControl(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Pump()
+    End Sub
+
     Public Sub Click(ByVal link As LinkLabel)
         Dim method As MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
         method.Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    ''' <summary>Edits a cell of a bound grid and leaves the row, which commits the edit to its data row.</summary>
+    Public Sub SetCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As Object)
+        grid.Rows(row).Cells(column).Value = value
+        grid.EndEdit()
+        grid.BindingContext(grid.DataSource, grid.DataMember).EndCurrentEdit()
     End Sub
 
     ''' <summary>Clicks the cell as the grid reports it (CellContentClick).</summary>

@@ -17,8 +17,30 @@ Namespace Global.TORTERIO
         End Sub
     End Class
 
+    ''' <summary>The host's grid. Removing a bound row deletes its data row, as on .NET (Mono only drops a grid row).</summary>
     Public Class TORTERIO_DataGridView
         Inherits DataGridView
+
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New BoundRowCollection(Me)
+        End Function
+
+        Private Class BoundRowCollection
+            Inherits DataGridViewRowCollection
+
+            Public Sub New(ByVal grid As DataGridView)
+                MyBase.New(grid)
+            End Sub
+
+            Public Overrides Sub Remove(ByVal row As DataGridViewRow)
+                Dim item As DataRowView = TryCast(row.DataBoundItem, DataRowView)
+                If item Is Nothing Then
+                    MyBase.Remove(row)
+                Else
+                    item.Delete()
+                End If
+            End Sub
+        End Class
     End Class
 
     Public Class LogHandler

@@ -1,0 +1,379 @@
+Imports TORTERIO.PlugInLib
+Imports Xunit
+
+''' <summary>The dialogs, opened the way TelMain (or the host) opens them, read back from the database.</summary>
+Public Class DialogTests
+    Implements IDisposable
+
+    Private ReadOnly m_Form As Form
+    Private ReadOnly m_Dialogs As New Dialogs
+
+    Public Sub New()
+        Db.Reset()
+        m_Form = StartTelMain()
+        Find(Of ComboBox)(m_Form, "cbAnlagen").SelectedValue = 1
+    End Sub
+
+    Private Sub Search(ByVal klappe As String)
+        Find(Of TextBox)(m_Form, "tbHauptnummer").Text = "100"
+        Find(Of TextBox)(m_Form, "tbKlappe").Text = klappe
+        Find(Of Button)(m_Form, "cmdSuchen").PerformClick()
+        Pump()
+    End Sub
+
+    Private Function Results() As String()
+        Dim list = Find(Of ListBox)(m_Form, "lbPersonen")
+        Return list.Items.Cast(Of Object)().Select(Function(i) list.GetItemText(i)).ToArray()
+    End Function
+
+    Private Sub Open(ByVal name As String)
+        Dim opener As Control = Find(Of Control)(m_Form, name)
+        If TypeOf opener Is LinkLabel Then Click(DirectCast(opener, LinkLabel)) Else ClickControl(opener)
+        Pump()
+    End Sub
+
+    Private Shared Sub Fill(ByVal form As Form, ByVal ParamArray values As String())
+        For i As Integer = 0 To values.Length - 1 Step 2
+            Find(Of Control)(form, values(i)).Text = values(i + 1)
+        Next
+    End Sub
+
+    Private Shared Sub Press(ByVal form As Form, ByVal name As String)
+        Find(Of Button)(form, name).PerformClick()
+    End Sub
+
+    Private Shared Function Column(ByVal sql As String) As String()
+        Return Db.Query(sql).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()).ToArray()
+    End Function
+
+    Private Shared Function RowOf(ByVal grid As DataGridView, ByVal columnName As String, ByVal value As String) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(columnName).Value.ToString() = value).Index
+    End Function
+
+    <Fact>
+    Public Sub NewExtensionIsInsertedAndSearched()
+        Search("99")
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbKlappenbez", "Neu")
+                             Press(f, "cmdAddPers")
+                         End Sub).Answer(DialogResult.OK)
+        Open("llbNeuanlage")
+        Assert.Equal({"Neuanlage der Klappe war erfolgreich"}, m_Dialogs.Messages)
+        Assert.Equal({"10099 - Neu - Neue Klappe"}, Results())
+    End Sub
+
+    <Fact>
+    Public Sub NewExtensionRefusals()
+        Search("99")
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbKlappenbez", "Ne'u")
+                             Press(f, "cmdAddPers")
+                             Fill(f, "tbKlappenbez", "Neu", "tbKlappe", "x")
+                             Press(f, "cmdAddPers")
+                             Fill(f, "tbKlappe", "23")
+                             Press(f, "cmdAddPers")
+                             Fill(f, "tbKlappe", "99", "tbKlappenbez", "Empfang")
+                             Press(f, "cmdAddPers")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.No)
+        Open("llbNeuanlage")
+        Assert.Equal({"Klappenbezeichnung darf keine Sonderzeichen beinhalten!", "Klappe muß eine Zahl, und größer 0 sein",
+                      "Klappe ist schon vorhanden(T_Telefon)", "Klappenbezeichnung ist bereits vorhanden wollen Sie die Klappe trotzdem erstellen"}, m_Dialogs.Messages)
+        Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM t_telefon WHERE klappe = '99'"))
+    End Sub
+
+    <Fact>
+    Public Sub PersonIsPickedAndAssigned()
+        Dim offersNewPerson As Boolean
+        Search("25")
+        m_Dialogs.Dialog(Sub(f)
+                             Press(f, "cmdObjManInt")
+                             Press(f, "cmdAddPers")
+                         End Sub).Dialog(Sub(selector)
+                                             offersNewPerson = Find(Of Button)(selector, "cmdNeu").Visible
+                                             Find(Of ListBox)(selector, "lbPersonen").SelectedValue = 46
+                                             Press(selector, "cmdOK")
+                                         End Sub)
+        Open("llbPerson")
+        Assert.True(offersNewPerson)
+        Assert.Equal({"10025 - Lager - 46 - MM"}, Results())
+    End Sub
+
+    <Fact>
+    Public Sub AssignedPersonIsMovedAfterTheQuestionAndNoPersonIsRefused()
+        Search("25")
+        m_Dialogs.Dialog(Sub(f)
+                             Press(f, "cmdAddPers")
+                             Press(f, "cmdObjManInt")
+                             Press(f, "cmdAddPers")
+                         End Sub).Answer(DialogResult.OK).Dialog(Sub(selector)
+                                                                     Find(Of ListBox)(selector, "lbPersonen").SelectedValue = 42
+                                                                     Press(selector, "cmdOK")
+                                                                 End Sub).Answer(DialogResult.Yes).Answer(DialogResult.OK)
+        Open("llbPerson")
+        Assert.Equal({"Bitte wählen Sie zuerst eine Person aus", "Person ist bereits einer Klappe zugewiesen? Wollen Sie die Alte Zuweisung löschen?", "Neue Zuordnung gespeichert"}, m_Dialogs.Messages)
+        Assert.Equal({"25"}, Column("SELECT klappe FROM ixtelefonbuch WHERE pnr = 42"))
+    End Sub
+
+    <Fact>
+    Public Sub PersonMovesToAnotherExtensionOfTheInstallation()
+        Search("23")
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbKlappe", "77")
+                             Press(f, "cmdAddPers")
+                             Fill(f, "tbKlappe", "24")
+                             Press(f, "cmdAddPers")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("llbPersonAndKlappe")
+        Assert.Equal({"Die Klappe(77) ist in dieser Anlage(Zentrale)nicht vorhanden!", "Zuweisung war efolgreich"}, m_Dialogs.Messages)
+        Assert.Equal({"24"}, Column("SELECT klappe FROM ixtelefonbuch WHERE pnr = 42"))
+        Assert.Equal({"False"}, Column("SELECT raumohneperson FROM t_telefon WHERE klappe = '24'"))
+    End Sub
+
+    <Fact>
+    Public Sub InstallationIsAddedRenamedAssignedAndRemoved()
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbanlagename", "Neue Anlage")
+                             Press(f, "cmdAddAnlagen")
+                             Dim grid = Find(Of DataGridView)(f, "dgAnlagen")
+                             grid.Rows(RowOf(grid, "colAnlageName", "Neue Anlage")).Selected = True
+                             Dim estates = Find(Of DataGridView)(f, "dgLiegenschaft")
+                             estates.Rows(RowOf(estates, "DataGridViewTextBoxColumn3", "000014-002")).Cells("colCkbox").Value = True
+                             SetCell(grid, RowOf(grid, "colAnlageName", "Neue Anlage"), "colAnlageName", "Anlage Ost")
+                             Press(f, "cmdSave")
+                             Press(f, "cmdExit")
+                         End Sub).Answer(DialogResult.OK)
+        Open("pbAnlageEdit")
+        Assert.Equal({"Speicherung erfolgreich"}, m_Dialogs.Messages)
+        Assert.Equal({"'000014-002'"}, Column("SELECT anlagenliegids FROM t_tel_anlagen WHERE anlagename = 'Anlage Ost'"))
+        Dim anlagen = Find(Of ComboBox)(m_Form, "cbAnlagen")
+        Assert.Contains("Anlage Ost", anlagen.Items.Cast(Of Object)().Select(Function(i) anlagen.GetItemText(i)))
+
+        m_Dialogs.Dialog(Sub(f)
+                             Dim grid = Find(Of DataGridView)(f, "dgAnlagen")
+                             ClickCell(grid, RowOf(grid, "colAnlageName", "Anlage Ost"), "colDelAnlage")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.Yes).Answer(DialogResult.OK)
+        Open("pbAnlageEdit")
+        Assert.Equal({"Wollen Sie die Anlage wirklich löschen?", "Speicherung erfolgreich"}, m_Dialogs.Messages.Skip(1))
+        Assert.Empty(Column("SELECT anlageid FROM t_tel_anlagen WHERE anlagename = 'Anlage Ost'"))
+    End Sub
+
+    <Fact>
+    Public Sub InstallationRefusals()
+        m_Dialogs.Dialog(Sub(f)
+                             Press(f, "cmdAddAnlagen")
+                             Fill(f, "tbanlagename", "Ost#")
+                             Press(f, "cmdAddAnlagen")
+                             Fill(f, "tbanlagename", "zentrale")
+                             Press(f, "cmdAddAnlagen")
+                             Dim grid = Find(Of DataGridView)(f, "dgAnlagen")
+                             ClickCell(grid, RowOf(grid, "colAnlageName", "Zentrale"), "colDelAnlage")
+                             ClickCell(grid, RowOf(grid, "colAnlageName", "Außenstelle"), "colDelAnlage")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.No)
+        Open("pbAnlageEdit")
+        Assert.Equal({"Anlagename muß ausgefüllt sein", "Anlagename darf keine Sonderzeichen beinhalten!", "Anlagename ist bereits vorhanden",
+                      "Der Anlage sind noch Klappen(t_telefon) zugeordnet!", "Wollen Sie die Anlage wirklich löschen?"}, m_Dialogs.Messages)
+        Assert.Equal(2L, Db.Scalar("SELECT count(*) FROM t_tel_anlagen"))
+    End Sub
+
+    <Fact>
+    Public Sub EqusOfTheInstallationAreListedAddedChangedAndDeleted()
+        Dim title As String = Nothing
+        Dim listed As Integer
+        m_Dialogs.Dialog(Sub(f)
+                             title = Find(Of Label)(f, "Label10").Text
+                             Dim grid = Find(Of DataGridView)(f, "dgEqu")
+                             listed = grid.Rows.Count
+                             Fill(f, "tbEqu", "b1b2b3b4", "tbDa", "30", "tbTyp", "TLA")
+                             Press(f, "cmdAddEqu")
+                             ClickCell(grid, RowOf(grid, "colEqu", "x9y8z7w6"), "colDelEqu")
+                             SetCell(grid, RowOf(grid, "colEqu", "a1b2c3d4"), "colAd", "defekt")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.Yes).Answer(DialogResult.OK)
+        Open("pbEquEdit")
+        Assert.Equal("EQU bearbeiten - Zentrale", title)
+        Assert.Equal(3, listed)
+        Assert.Equal({"Speicherung erfolgreich", "Wollen Sie die EQU (x9y8z7w6) wirklich löschen?", "Liste der EQUs wurde aktualisiert."}, m_Dialogs.Messages)
+        Assert.Equal({"a1b2c3d4 12 TLA defekt", "a1b2c3d5 13 TLA defekt", "b1b2b3b4 30 TLA "},
+                     Column("SELECT an_equ || ' ' || an_da || ' ' || an_type || ' ' || an_ad FROM t_telefon_anlage WHERE anlageid = 1 ORDER BY an_equ"))
+    End Sub
+
+    <Fact>
+    Public Sub EquRefusals()
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbEqu", "A1B2C3D4", "tbDa", "1", "tbTyp", "T")
+                             Press(f, "cmdAddEqu")
+                             Fill(f, "tbEqu", "neu", "tbDa", "")
+                             Press(f, "cmdAddEqu")
+                             Fill(f, "tbEqu", "n#u", "tbDa", "1")
+                             Press(f, "cmdAddEqu")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("pbEquEdit")
+        Assert.Equal({"Eintrag(EQU) schon vorhanden", "EQU, DA und Typ müssen ausgefüllt sein!", "EQU darf keine Sonderzeichen beinhalten!"}, m_Dialogs.Messages)
+        Assert.Equal(3L, Db.Scalar("SELECT count(*) FROM t_telefon_anlage"))
+    End Sub
+
+    <Fact>
+    Public Sub CablesAreFilteredAddedChangedAndDeleted()
+        Dim listed As String() = Nothing
+        Search("23")
+        m_Dialogs.Dialog(Sub(f)
+                             Dim grid = Find(Of DataGridView)(f, "dgKabel")
+                             listed = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("/", {"colVerteilerNr", "colVerteilerKabel", "colKlappe"}.Select(Function(c) r.Cells(c).Value.ToString()))).ToArray()
+                             Fill(f, "tbVerteilerNr", "V3", "tbKabel", "K30", "tbPanell", "P3", "tbInsertTyp", "TYP3", "tbInsert", "1", "tbRbnr", "RB-300", "tbRbnrVert", "RB-301")
+                             Press(f, "cmdAddKabel")
+                             DirectCast(grid.DataSource, DataTable).Rows(0)("vert_panell") = "P9"
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("pbKabelEdit")
+        Assert.Equal({"V1/K1/23"}, listed)
+        Assert.Equal({"Speicherung erfolgreich", "Liste der Kabel wurde aktualliesiert"}, m_Dialogs.Messages)
+        Assert.Equal({"1 P3 RB-300 RB-301"}, Column("SELECT anlageid || ' ' || vert_panell || ' ' || vert_rbnr || ' ' || vert_rbnrverteiler FROM t_umnt_verteiler WHERE vert_kabel = 'K30'"))
+        Assert.Equal({"P9"}, Column("SELECT vert_panell FROM t_umnt_verteiler WHERE vert_kabel = 'K1'"))
+
+        m_Dialogs.Dialog(Sub(f)
+                             Dim grid = Find(Of DataGridView)(f, "dgKabel")
+                             ClickCell(grid, 0, "colDelKabel")
+                         End Sub).Answer(DialogResult.Yes)
+        Open("pbKabelEdit")
+        Assert.Empty(Column("SELECT id FROM t_umnt_verteiler WHERE vert_kabel = 'K1'"))
+    End Sub
+
+    <Fact>
+    Public Sub CableRefusals()
+        ' An entry whose distributor an extension names as its main cable is in use.
+        Db.Execute("UPDATE t_telefon SET hauptkabel = 'V1' WHERE klappe = '24'")
+        Search("23")
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbVerteilerNr", "V1", "tbKabel", "K1", "tbPanell", "P1", "tbInsertTyp", "TYP1", "tbInsert", "1", "tbRbnr", "RB-100")
+                             Press(f, "cmdAddKabel")
+                             Fill(f, "tbRbnrVert", "RB-102")
+                             Press(f, "cmdAddKabel")
+                             Fill(f, "tbKabel", "K'1")
+                             Press(f, "cmdAddKabel")
+                             ClickCell(Find(Of DataGridView)(f, "dgKabel"), 0, "colDelKabel")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("pbKabelEdit")
+        Assert.Equal({"Zum Anlegen müssen alle Felder ausgefüllt werden", "Eintrag schon vorhanden", "Kabel darf keine Sonderzeichen beinhalten!", "Es sind noch Klappen zugeordnet!"}, m_Dialogs.Messages)
+        Assert.Equal(4L, Db.Scalar("SELECT count(*) FROM t_umnt_verteiler"))
+    End Sub
+
+    <Fact>
+    Public Sub HandsetTypesAreAddedChangedAndDeleted()
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbTyp", "OpenScape", "tbHersteller", "Atos")
+                             Press(f, "cmdAddApparat")
+                             Dim grid = Find(Of DataGridView)(f, "dgApparate")
+                             ClickCell(grid, RowOf(grid, "colATypID", "OpenScape"), "colDelApparat")
+                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 60"), "colAHersteller", "Siemens")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.Yes).Answer(DialogResult.OK)
+        Open("pbApparateEdit")
+        Assert.Equal({"Speicherung erfolgreich", "Wollen Sie den Apparat wirklich löschen?", "Liste der Apparate wurde aktuallisiert."}, m_Dialogs.Messages)
+        Assert.Equal({"OpenStage 40 Unify", "OpenStage 60 Siemens"}, Column("SELECT apparatetyp || ' ' || apparatehersteller FROM t_telefon_apparate ORDER BY 1"))
+    End Sub
+
+    <Fact>
+    Public Sub HandsetTypeRefusals()
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbTyp", "Neu")
+                             Press(f, "cmdAddApparat")
+                             Fill(f, "tbHersteller", "A'B")
+                             Press(f, "cmdAddApparat")
+                             Fill(f, "tbTyp", "openstage 40", "tbHersteller", "X")
+                             Press(f, "cmdAddApparat")
+                             Dim grid = Find(Of DataGridView)(f, "dgApparate")
+                             ClickCell(grid, RowOf(grid, "colATypID", "OpenStage 40"), "colDelApparat")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("pbApparateEdit")
+        Assert.Equal({"Felder müssen ausgefüllt sein!", "Hersteller darf keine Sonderzeichen beinhalten!", "Eintrag(Typ) schon vorhanden", "Der Apparat ist noch einer Klappe zugeordnet!"}, m_Dialogs.Messages)
+        Assert.Equal(2L, Db.Scalar("SELECT count(*) FROM t_telefon_apparate"))
+    End Sub
+
+    <Fact>
+    Public Sub FreeLinePathFindsFreeCablesAndSavesTheGrid()
+        Dim cables As String() = Nothing
+        Dim found As Integer
+        Dim reverted As String = Nothing
+        m_Dialogs.Dialog(Sub(f)
+                             Find(Of ComboBox)(f, "cbVertnr").SelectedValue = "V1"
+                             Dim combo = Find(Of ComboBox)(f, "cbVertkabel")
+                             cables = combo.Items.Cast(Of Object)().Select(Function(i) combo.GetItemText(i)).ToArray()
+                             combo.SelectedValue = "K3"
+                             Press(f, "cmdSuche")
+                             Dim grid = Find(Of DataGridView)(f, "dgKabel")
+                             found = grid.Rows.Count
+                             SetCell(grid, 0, "colBemerkung", "weg")
+                             Press(f, "cmdAbbruch")
+                             reverted = grid.Rows(0).Cells("colBemerkung").Value.ToString()
+                             SetCell(grid, 0, "colBemerkung", "frei")
+                             SetCell(grid, 0, "colpaar1", "11")
+                             SetCell(grid, 0, "colKlappe", "40")
+                             SetCell(grid, 0, "colHauptnummer", "100")
+                             Press(f, "cmdSave")
+                             Press(f, "cmdHelp")
+                         End Sub).Answer(DialogResult.OK)
+        Open("llbFreierLeitungsweg")
+        Assert.Equal({"Bitte wählen...", "K3"}, cables)
+        Assert.Equal(1, found)
+        Assert.Equal("", reverted)
+        Assert.Equal({"Speicherung erfolgreich."}, m_Dialogs.Messages)
+        Assert.Equal({"frei"}, Column("SELECT bemerkung FROM t_umnt_verteiler WHERE vert_kabel = 'K3'"))
+        Assert.Equal({"11 40 100 TYP2"}, Column("SELECT paar1 || ' ' || klappe || ' ' || hauptnummer || ' ' || inserttyp FROM t_telefon WHERE verteilerkabel1 = 'K3'"))
+        Assert.EndsWith("#TelFrLtgweg", PlugInManager.LastHelpTopic)
+    End Sub
+
+    <Fact>
+    Public Sub FreeLinePathFilters()
+        Dim found As New List(Of String)
+        m_Dialogs.Dialog(Sub(f)
+                             Dim grid = Find(Of DataGridView)(f, "dgKabel")
+                             Dim search = Sub(values As String())
+                                              Fill(f, "tbraumbnr", "", "tbTuerschildnr", "", "tbBemerkung", "", "tbKlappe", "", "tbHauptnummer", "", "tbPaar1", "")
+                                              Fill(f, values)
+                                              Press(f, "cmdSuche")
+                                              found.Add(String.Join(",", grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("colVertKabel").Value)))
+                                          End Sub
+                             search({})
+                             Find(Of CheckBox)(f, "chkAlleAnzeigen").Checked = True
+                             search({"tbraumbnr", "RB-10*"})
+                             search({"tbTuerschildnr", "T-1.02"})
+                             search({"tbBemerkung", "Bemerk*"})
+                             search({"tbKlappe", "2*", "tbHauptnummer", "10*"})
+                             search({"tbPaar1", "5"})
+                         End Sub)
+        Open("llbFreierLeitungsweg")
+        Assert.Equal({"K3", "K1,K2,K3", "K2", "K1", "K1,K2,K10", "K1"}, found)
+    End Sub
+
+    <Fact>
+    Public Sub LookupValuesAreAddedChangedAndDeleted()
+        Using form As Form = TorterioHost.Program.CreateLookupForm("Zylinder")
+            form.Show()
+            Pump()
+            Fill(form, "tbLookupShort", "Z3", "tbLookupLong", "Zylinder 3")
+            m_Dialogs.Answer(DialogResult.OK).Answer(DialogResult.OK)
+            Press(form, "cmdAddLookup")
+            Fill(form, "tbLookupShort", "Z1", "tbLookupLong", "Zylinder 1")
+            Press(form, "cmdAddLookup")
+            Dim grid = Find(Of DataGridView)(form, "dgLookup")
+            SetCell(grid, RowOf(grid, "colWiShort", "Z1"), "colWiLong", "Zylinder eins")
+            Press(form, "cmdSave")
+            m_Dialogs.Answer(DialogResult.Yes)
+            ClickCell(grid, RowOf(grid, "colWiShort", "Z2"), "colDelLookup")
+            Press(form, "cmdExit")
+            Pump()
+            Assert.False(form.Visible)
+        End Using
+        Assert.Equal({"Speicherung erfolgreich", "Eintrag schon vorhanden", "Wollen Sie den Lookupwert wirklich löschen?"}, m_Dialogs.Messages)
+        Assert.Equal({"Zylinder Z1 Zylinder eins", "Zylinder Z3 Zylinder 3"}, Column("SELECT type || ' ' || short || ' ' || long FROM wi_lookup ORDER BY short"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Pump()
+        m_Dialogs.Dispose()
+        m_Form.Dispose()
+        Assert.Empty(m_Dialogs.Errors)
+        Assert.Equal(0, m_Dialogs.Pending)
+    End Sub
+End Class
