@@ -25,6 +25,8 @@ Public Module Db
     End Property
 
     Public Sub Reset()
+        ' A connection that the last test left open would keep the old schema's types.
+        TORTERIO.XMLStructure.XMLProject.ActiveProject.GetDataSource("").CloseConnection()
         Dim script As String = "DROP SCHEMA public CASCADE; CREATE SCHEMA public;" & vbLf &
             String.Join(vbLf, {"stubs/Database/sqlserver.sql", "src/Telefonwartung.sql", "stubs/Database/host.sql"}.Select(Function(f) File.ReadAllText(Path.Combine(Root, f))))
         Execute(script)

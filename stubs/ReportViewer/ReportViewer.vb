@@ -78,7 +78,7 @@ Namespace Global.Microsoft.Reporting.WinForms
                 Dim name As String = parameter.Attribute("Name").Value
                 Dim defaultValue As XElement = Children(parameter, "Value").FirstOrDefault()
                 If Not m_Values.ContainsKey(name) AndAlso defaultValue Is Nothing Then Throw New InvalidOperationException("The '" & name & "' parameter is missing a value.")
-                text.AppendLine(name & " = " & If(m_Values.ContainsKey(name), m_Values(name), defaultValue.Value))
+                text.Append(name & " = " & If(m_Values.ContainsKey(name), m_Values(name), defaultValue.Value) & vbCrLf)
             Next
             For Each dataSet As XElement In Children(report, "DataSet")
                 Dim name As String = dataSet.Attribute("Name").Value
@@ -86,10 +86,10 @@ Namespace Global.Microsoft.Reporting.WinForms
                 If source Is Nothing Then Throw New InvalidOperationException("A data source instance has not been supplied for the data source '" & name & "'.")
                 Dim fields = Children(dataSet, "Field").Select(Function(f) Children(f, "DataField").First().Value).ToList()
                 Dim rows As DataTable = If(TryCast(source.Value, DataTable), New DataTable)
-                text.AppendLine(name & ": " & rows.Rows.Count & " Zeilen")
-                text.AppendLine(String.Join(" | ", fields))
+                text.Append(name & ": " & rows.Rows.Count & " Zeilen" & vbCrLf)
+                text.Append(String.Join(" | ", fields) & vbCrLf)
                 For Each row As DataRow In rows.Rows
-                    text.AppendLine(String.Join(" | ", fields.Select(Function(f) If(rows.Columns.Contains(f), row(f).ToString(), "#Error"))))
+                    text.Append(String.Join(" | ", fields.Select(Function(f) If(rows.Columns.Contains(f), row(f).ToString(), "#Error"))) & vbCrLf)
                 Next
             Next
             Return text.ToString()
