@@ -249,10 +249,10 @@ Public Class TelImpExp
                                     ' The command is reused for every row. Without Clear the
                                     ' parameter names would be added again.
                                     dbcmd.Parameters.Clear()
-                                    dbcmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("equ", buf))
-                                    dbcmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("da", Exl.ActiveSheet.Cells(i, 2).value))
-                                    dbcmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("typ", Exl.ActiveSheet.Cells(i, 3).value))
-                                    dbcmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("anlid", m_AnlageId))
+                                    dbcmd.Parameters.Add(m_datasource.GetNewParameter("equ", buf))
+                                    dbcmd.Parameters.Add(m_datasource.GetNewParameter("da", Exl.ActiveSheet.Cells(i, 2).value))
+                                    dbcmd.Parameters.Add(m_datasource.GetNewParameter("typ", Exl.ActiveSheet.Cells(i, 3).value))
+                                    dbcmd.Parameters.Add(m_datasource.GetNewParameter("anlid", m_AnlageId))
                                     dbcmd.ExecuteNonQuery()
                                 Else
                                     sb.AppendLine("EQU (" & buf & ") ist bereits vorhanden und wird nicht mehr importiert!")

@@ -71,7 +71,7 @@ End Module
 Public Class Dialogs
     Implements IDisposable
 
-    Private ReadOnly m_Answers As New Queue(Of Action(Of Form))
+    Private ReadOnly m_Answers As New List(Of Action(Of Form))
     Private ReadOnly m_Handled As New HashSet(Of Form)
     Private WithEvents m_Timer As New Timer With {.Interval = 40, .Enabled = True}
 
@@ -80,7 +80,7 @@ Public Class Dialogs
 
     ''' <summary>The next message box is closed with this answer.</summary>
     Public Function Answer(ByVal result As DialogResult) As Dialogs
-        m_Answers.Enqueue(Sub(f)
+        m_Answers.Add(Sub(f)
                               Messages.Add(MessageText(f))
                               f.DialogResult = result
                           End Sub)
@@ -89,7 +89,7 @@ Public Class Dialogs
 
     ''' <summary>The next input box gets this text and OK (Nothing: Cancel).</summary>
     Public Function Input(ByVal text As String) As Dialogs
-        m_Answers.Enqueue(Sub(f)
+        m_Answers.Add(Sub(f)
                               Messages.Add(f.Controls.OfType(Of Label)().Select(Function(l) l.Text).FirstOrDefault())
                               If text Is Nothing Then
                                   f.CancelButton.PerformClick()
@@ -102,8 +102,8 @@ Public Class Dialogs
     End Function
 
     ''' <summary>The next dialog is handed to this action; it is closed afterwards if still open.</summary>
-    Public Function Dialog(ByVal action As Action(Of Form)) As Dialogs
-        m_Answers.Enqueue(Sub(f)
+    Public Function Dialog(ByVal action As Action(Of Form), Optional ByVal first As Boolean = False) As Dialogs
+        m_Answers.Insert(If(first, 0, m_Answers.Count), Sub(f)
                               Try
                                   action(f)
                               Catch ex As Exception
@@ -136,7 +136,8 @@ Public Class Dialogs
                     Messages.Add("Unerwartet: " & MessageText(form))
                     form.BeginInvoke(Sub() form.DialogResult = DialogResult.Cancel)
                 Else
-                    Dim action As Action(Of Form) = m_Answers.Dequeue()
+                    Dim action As Action(Of Form) = m_Answers(0)
+                    m_Answers.RemoveAt(0)
                     form.BeginInvoke(Sub() action(form))
                 End If
             End If
