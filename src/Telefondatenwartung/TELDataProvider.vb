@@ -64,8 +64,8 @@ Public Class TELDataProvider
                 If DRARALIOSecurityProvider.GetInheritedSecPolicyProjectDependend(Me.ProvidedName, id).AllowRead() Then
                     allowedIds = allowedIds & "'" & id & "',"
                 End If
-                allowedIds = allowedIds.TrimEnd(CChar(Chr(44)))
             Next
+            allowedIds = allowedIds.TrimEnd(CChar(Chr(44)))
             ' With no readable floor, nothing is queried and the rooms published earlier stay as
             ' they are.
             If allowedIds = String.Empty Then
@@ -75,7 +75,7 @@ Public Class TELDataProvider
             statement = statement & "insert into @tabRBNR_to_RKV_ID (RAUMBUCHNUMMER,RKV_ID,TUERSNR)" & vbNewLine
             statement = statement & "select RAUMBUCHNUMMER, RKV_ID, TUERSNR" & vbNewLine
             statement = statement & "from QRR_RAUM" & vbNewLine
-            statement = statement & "where left(rkv_id,14) in ('000014-001-106')" & vbNewLine
+            statement = statement & "where left(rkv_id,14) in (" & allowedIds & ")" & vbNewLine
 
             statement = statement & "Select distinct" & vbNewLine
             statement = statement & "vert.VERT_VerteilerNr, vert.VERT_Kabel, qrr_vert.RAUMBUCHNUMMER As RBNR_VERT, qrr_vert.TUERSNR As TSNR_VERT, qrr_vert.NUTZUNG As NU_VERT," & vbNewLine
@@ -140,7 +140,7 @@ Public Class TELDataProvider
                 If oldObjectKey <> ObjectKey Then
                     PubishReverse(vals, oldObjectKey)
                     vals = New Dictionary(Of String, TORTERIO.PropertyValue)
-                    count = 0
+                    count = 1
                     prop = New PropertyValue("TELVertRBNR", R.Item("RBNR_Vert").ToString, "Verteiler Raumbuchnummer", Category, "", GetType(String).FullName)
                     vals.Add(prop.Name, prop)
                     prop = New PropertyValue("TELVertTSNR", R.Item("TSNR_Vert").ToString, "Verteiler Türschildnummer", Category, "", GetType(String).FullName)
