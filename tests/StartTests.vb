@@ -11,11 +11,18 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub LoadFillsInstallationsAndKeepsTheChosenOneForTheNextStart()
+    Public Sub LoadFillsInstallationsAndAnotherOneIsSearchedAndKeptForTheNextStart()
         Using form As Form = StartTelMain()
             Dim anlagen = Find(Of ComboBox)(form, "cbAnlagen")
             Assert.Equal({"Außenstelle", "Zentrale"}, DirectCast(anlagen.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("anlagename").ToString()))
+            anlagen.SelectedValue = 1
+            Find(Of TextBox)(form, "tbHauptnummer").Text = "100"
+            Find(Of TextBox)(form, "tbKlappe").Text = "23"
+            Find(Of Button)(form, "cmdSuchen").PerformClick()
+            ' Another installation repeats the search there.
             anlagen.SelectedValue = 2
+            Pump()
+            Assert.Equal("kein Ergebnis für Klappe: 23", Find(Of ListBox)(form, "lbPersonen").Items(0).ToString())
         End Using
         Using form As Form = StartTelMain()
             Assert.Equal("Außenstelle", Find(Of ComboBox)(form, "cbAnlagen").Text)
