@@ -15,15 +15,11 @@ Public Class DialogTests
     End Sub
 
     Private Sub Search(ByVal klappe As String)
-        Find(Of TextBox)(m_Form, "tbHauptnummer").Text = "100"
-        Find(Of TextBox)(m_Form, "tbKlappe").Text = klappe
-        Find(Of Button)(m_Form, "cmdSuchen").PerformClick()
-        Pump()
+        SearchExtension(m_Form, klappe)
     End Sub
 
     Private Function Results() As String()
-        Dim list = Find(Of ListBox)(m_Form, "lbPersonen")
-        Return list.Items.Cast(Of Object)().Select(Function(i) list.GetItemText(i)).ToArray()
+        Return Ui.Results(m_Form)
     End Function
 
     Private Sub Open(ByVal name As String)

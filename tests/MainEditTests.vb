@@ -20,16 +20,11 @@ Public Class MainEditTests
     End Function
 
     Private Sub Search(ByVal klappe As String)
-        Control(Of TextBox)("tbHauptnummer").Text = "100"
-        Control(Of TextBox)("tbKlappe").Text = klappe
-        Control(Of TextBox)("tbSuchText").Text = ""
-        Control(Of Button)("cmdSuchen").PerformClick()
-        Pump()
+        SearchExtension(m_Form, klappe)
     End Sub
 
     Private Function Results() As String()
-        Dim list = Control(Of ListBox)("lbPersonen")
-        Return list.Items.Cast(Of Object)().Select(Function(i) list.GetItemText(i)).ToArray()
+        Return Ui.Results(m_Form)
     End Function
 
     Private Sub ClickLink(ByVal name As String)

@@ -69,9 +69,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub DataSheetShowsTheSelectedExtensionAndItsPerson()
-        Find(Of TextBox)(m_Form, "tbHauptnummer").Text = "100"
-        Find(Of TextBox)(m_Form, "tbKlappe").Text = "23"
-        Find(Of Button)(m_Form, "cmdSuchen").PerformClick()
+        SearchExtension(m_Form, "23")
         Find(Of Button)(m_Form, "cmdPrintDb").PerformClick()
         Using window As ReportUebersicht = OpenForm(Of ReportUebersicht)()
             Dim text As String = Find(Of TextBox)(window, "txtReport").Text

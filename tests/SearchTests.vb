@@ -19,8 +19,7 @@ Public Class SearchTests
     End Function
 
     Private Function Results() As String()
-        Dim list = Find(Of ListBox)(m_Form, "lbPersonen")
-        Return list.Items.Cast(Of Object)().Select(Function(i) list.GetItemText(i)).ToArray()
+        Return Ui.Results(m_Form)
     End Function
 
     Private Sub Search(ByVal hauptnummer As String, ByVal klappe As String, Optional ByVal criterion As Integer = 0, Optional ByVal term As String = "")

@@ -75,6 +75,13 @@ Public Class Dialogs
     Private ReadOnly m_Handled As New HashSet(Of Form)
     Private WithEvents m_Timer As New Timer With {.Interval = 40, .Enabled = True}
 
+    ''' <summary>Only the newest instance answers; the older ones' timers idle.</summary>
+    Private Shared s_Current As Dialogs
+
+    Public Sub New()
+        s_Current = Me
+    End Sub
+
     ''' <summary>The texts of the message boxes answered, in order.</summary>
     Public ReadOnly Property Messages As New List(Of String)
 
@@ -129,6 +136,7 @@ Public Class Dialogs
     End Function
 
     Private Sub m_Timer_Tick(sender As Object, e As EventArgs) Handles m_Timer.Tick
+        If s_Current IsNot Me Then Return
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If form.Modal AndAlso form.Visible AndAlso Not m_Handled.Contains(form) Then
                 m_Handled.Add(form)
@@ -172,6 +180,21 @@ Public Module Ui
         form.Show()
         Pump()
         Return form
+    End Function
+
+    ''' <summary>TelMain's search of an extension of main number 100.</summary>
+    Public Sub SearchExtension(ByVal form As Form, ByVal klappe As String)
+        Find(Of TextBox)(form, "tbHauptnummer").Text = "100"
+        Find(Of TextBox)(form, "tbKlappe").Text = klappe
+        Find(Of TextBox)(form, "tbSuchText").Text = ""
+        Find(Of Button)(form, "cmdSuchen").PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>The lines of TelMain's result list.</summary>
+    Public Function Results(ByVal form As Form) As String()
+        Dim list = Find(Of ListBox)(form, "lbPersonen")
+        Return list.Items.Cast(Of Object)().Select(Function(i) list.GetItemText(i)).ToArray()
     End Function
 
     Public Function OpenForm(Of T As Form)() As T

@@ -10,8 +10,7 @@ set +e
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/GarlaRen.Tests.dll -noshadow -noappdomain -parallel none "$@" | tee /tmp/garlaren-tests.log
 STATUS=${PIPESTATUS[0]}
 SUMMARY=$(grep -E "Total: [0-9]+" /tmp/garlaren-tests.log | tail -1)
-TOTAL=$(echo "$SUMMARY" | sed -E 's/.*Total: ([0-9]+).*/\1/')
-FAILED=$(echo "$SUMMARY" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
-ERRORS=$(echo "$SUMMARY" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
-echo "$((TOTAL - FAILED)) passed, $((FAILED + ERRORS)) failed"
+count() { echo "$SUMMARY" | grep -oE "$1: [0-9]+" | grep -oE "[0-9]+" || echo 0; }
+TOTAL=$(count Total); FAILED=$(count Failed); ERRORS=$(count Errors); SKIPPED=$(count Skipped)
+echo "$((TOTAL - FAILED - SKIPPED)) passed, $((FAILED + ERRORS)) failed"
 exit $STATUS
