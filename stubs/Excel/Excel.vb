@@ -84,12 +84,12 @@ Public Class Workbooks
     End Property
 
     Public Function Add() As Workbook
-        Return Activate(New Workbook(m_Application, "Mappe" & (m_Books.Count + 1)))
+        Return Activate(New Workbook(m_Application))
     End Function
 
     ''' <summary>Reads every sheet of an .xls or .xlsx file.</summary>
     Public Function Open(ByVal fileName As String) As Workbook
-        Dim book As New Workbook(m_Application, Path.GetFileName(fileName))
+        Dim book As New Workbook(m_Application)
         book.SheetList.Clear()
         Using stream As FileStream = File.Open(fileName, FileMode.Open, FileAccess.Read)
             Using reader As IExcelDataReader = ExcelReaderFactory.CreateReader(stream)
@@ -122,11 +122,9 @@ Public Class Workbook
     Friend ReadOnly Application As Application
     Friend ReadOnly SheetList As New List(Of Worksheet)
     Friend ActiveSheet As Worksheet
-    Public ReadOnly Property Name As String
 
-    Friend Sub New(ByVal application As Application, ByVal name As String)
+    Friend Sub New(ByVal application As Application)
         Me.Application = application
-        Me.Name = name
         SheetList.Add(New Worksheet(Me, "Tabelle1"))
         ActiveSheet = SheetList(0)
     End Sub
@@ -216,16 +214,12 @@ Public Class Range
     End Sub
 
     ''' <summary>The value of the first cell, Nothing when it is empty.</summary>
-    Public Property Value As Object
+    Public ReadOnly Property Value As Object
         Get
             Dim result As Object = Nothing
             m_Sheet.CellValues.TryGetValue(Tuple.Create(m_Top, m_Left), result)
             Return result
         End Get
-        Set(value As Object)
-            SetCell(m_Top, m_Left, value)
-            m_Sheet.Changed()
-        End Set
     End Property
 
     ''' <summary>The first cell as it is displayed.</summary>

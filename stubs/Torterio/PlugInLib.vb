@@ -56,11 +56,9 @@ Namespace Global.TORTERIO.PlugInLib
     Public Class PlugInInfoAttribute
         Inherits Attribute
 
-        Public ReadOnly Property Name As String
         Public ReadOnly Property Caption As String
 
         Public Sub New(ByVal name As String, ByVal visible As Boolean, ByVal caption As String, ByVal multiple As Boolean)
-            Me.Name = name
             Me.Caption = caption
         End Sub
     End Class
@@ -69,10 +67,7 @@ Namespace Global.TORTERIO.PlugInLib
     Public Class SecurityInfoAttribute
         Inherits Attribute
 
-        Public ReadOnly Property Names As String()
-
         Public Sub New(ByVal names As String())
-            Me.Names = names
         End Sub
     End Class
 

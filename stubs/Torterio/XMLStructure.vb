@@ -23,7 +23,7 @@ Namespace Global.TORTERIO.XMLStructure
             If Not m_Sources.ContainsKey(name) Then
                 Dim connection As String = HostSettings.Value(name)
                 If connection Is Nothing Then Throw New ArgumentException("Keine Datenquelle: " & name)
-                m_Sources(name) = New TORTERIODataSource(name, connection)
+                m_Sources(name) = New TORTERIODataSource(connection)
             End If
             Return m_Sources(name)
         End Function
@@ -32,10 +32,7 @@ Namespace Global.TORTERIO.XMLStructure
     Public Class TORTERIODataSource
         Private ReadOnly m_Connection As NpgsqlConnection
 
-        Public ReadOnly Property Name As String
-
-        Public Sub New(ByVal name As String, ByVal connectionString As String)
-            Me.Name = name
+        Public Sub New(ByVal connectionString As String)
             m_Connection = New NpgsqlConnection(connectionString)
         End Sub
 
