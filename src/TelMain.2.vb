@@ -388,6 +388,9 @@ Partial Public Class TelMain
             Me.tbDosenNr.Text = dr("dosennr").ToString
             Me.tbAnmerkung.Text = dr("anmerkung").ToString
             Me.cbApparateType.SelectedValue = dr("apparatetyp").ToString
+            ' A type that is not in the list selects none (under Mono the list would move to its
+            ' first type when another one was selected).
+            If Me.cbApparateType.SelectedValue & "" <> dr("apparatetyp").ToString Then Me.cbApparateType.SelectedIndex = -1
             Me.cbInsert.SelectedValue = dr("tinsert").ToString
             Me.cbInsertType.SelectedValue = dr("inserttyp").ToString
         Catch ex As Exception
@@ -419,7 +422,7 @@ Partial Public Class TelMain
     End Sub
 
     Private Sub FillApparateCombo()
-        ' Loaded once; later calls reuse the bound list.
+        ' Loaded while unbound; later calls reuse the bound list.
         If Me.cbApparateType.DataSource Is Nothing Then
             Try
                 m_datasource.OpenConnection()

@@ -330,10 +330,16 @@ Partial Public Class TelMain
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = "Apparate bearbeiten..."
 
-      ' The handset list is reloaded only when the dialog ends with OK.
+      ' The handset list is reloaded only when the dialog ends with OK: unbound first, so that
+      ' FillApparateCombo loads it again, and the extension's type is selected again. Unbinding
+      ' clears the display member, which the value member sets again only when it changes.
       If myForm.ShowDialog(ParentForm) = DialogResult.OK Then
          'korrekt eingegeben, Daten in DB eingetragen
+         Dim apparateTyp As String = cbApparateType.SelectedValue & ""
+         cbApparateType.DataSource = Nothing
+         cbApparateType.ValueMember = ""
          FillApparateCombo()
+         cbApparateType.SelectedValue = apparateTyp
       End If
 
    End Sub
@@ -358,7 +364,12 @@ Partial Public Class TelMain
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = " Kabel bearbeiten..."
       If myForm.ShowDialog(ParentForm) = DialogResult.OK Then
+         ' The cable list's key is cleared, so that it is loaded again with the distributors; the
+         ' extension's cable is selected again.
+         Dim kabel As String = cbVerteilerkabel.SelectedValue & ""
+         cbVerteilerkabel.Tag = Nothing
          FillVerteilerCombo()
+         cbVerteilerkabel.SelectedValue = kabel
       End If
 
    End Sub

@@ -236,6 +236,20 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub AddedCableIsOfferedAfterSaveAndTheExtensionKeepsItsCable()
+        Search("24")
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbVerteilerNr", "V1", "tbKabel", "K30", "tbPanell", "P3", "tbInsertTyp", "TYP3", "tbInsert", "1", "tbRbnr", "RB-300", "tbRbnrVert", "RB-301")
+                             Press(f, "cmdAddKabel")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("pbKabelEdit")
+        Dim combo = Find(Of ComboBox)(m_Form, "cbVerteilerkabel")
+        Assert.Equal({"K1", "K2", "K3", "K30"}, combo.Items.Cast(Of Object)().Select(Function(i) combo.GetItemText(i)))
+        Assert.Equal("K2", combo.Text)
+    End Sub
+
+    <Fact>
     Public Sub CableRefusals()
         ' An entry whose distributor an extension names as its main cable is in use.
         Db.Execute("UPDATE t_telefon SET hauptkabel = 'V1' WHERE klappe = '24'")
@@ -267,6 +281,37 @@ Public Class DialogTests
         Open("pbApparateEdit")
         Assert.Equal({"Speicherung erfolgreich", "Wollen Sie den Apparat wirklich löschen?", "Liste der Apparate wurde aktuallisiert."}, m_Dialogs.Messages)
         Assert.Equal({"OpenStage 40 Unify", "OpenStage 60 Siemens"}, Column("SELECT apparatetyp || ' ' || apparatehersteller FROM t_telefon_apparate ORDER BY 1"))
+    End Sub
+
+    <Fact>
+    Public Sub AddedHandsetTypeIsOfferedAfterOkAndTheExtensionKeepsItsType()
+        Search("23")
+        m_Dialogs.Dialog(Sub(f)
+                             Fill(f, "tbTyp", "Gigaset C430", "tbHersteller", "Gigaset AG")
+                             Press(f, "cmdAddApparat")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK)
+        Open("pbApparateEdit")
+        Dim combo = Find(Of ComboBox)(m_Form, "cbApparateType")
+        Assert.Contains("Gigaset C430", combo.Items.Cast(Of Object)().Select(Function(i) combo.GetItemText(i)))
+        Assert.Equal("OpenStage 40", combo.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EditOfTheCurrentGridRowIsSavedWhenTheFocusMovesToSave()
+        m_Dialogs.Dialog(Sub(f)
+                             Dim grid = Find(Of DataGridView)(f, "dgApparate")
+                             f.ActiveControl = grid
+                             grid.CurrentCell = grid.Rows(0).Cells("colAHersteller")
+                             grid.BeginEdit(True)
+                             grid.EditingControl.Text = "Siemens"
+                             ' Tab, then the click on Speichern moves the focus to the button.
+                             grid.CurrentCell = grid.Rows(0).Cells("colATypID")
+                             f.ActiveControl = Find(Of Button)(f, "cmdSave")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK)
+        Open("pbApparateEdit")
+        Assert.Equal({"OpenStage 40 Siemens", "OpenStage 60 Unify"}, Column("SELECT apparatetyp || ' ' || apparatehersteller FROM t_telefon_apparate ORDER BY 1"))
     End Sub
 
     <Fact>

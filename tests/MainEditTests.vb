@@ -52,6 +52,18 @@ Public Class MainEditTests
     End Sub
 
     <Fact>
+    Public Sub ExtensionWithoutHandsetTypeShowsAndKeepsNone()
+        Search("23")
+        Search("24")
+        Assert.Equal("", Control(Of ComboBox)("cbApparateType").Text)
+        Assert.Equal("", Control(Of Label)("lbHersteller").Text)
+        m_Dialogs.Answer(DialogResult.OK)
+        Control(Of Button)("cmdSave").PerformClick()
+        Assert.Equal({"Speicherung erfolgreich"}, m_Dialogs.Messages)
+        Assert.Equal(" ", Db.Scalar("SELECT coalesce(apparatetyp, '') || ' ' || coalesce(apparatehersteller, '') FROM t_telefon WHERE klappe = '24'"))
+    End Sub
+
+    <Fact>
     Public Sub RemovingThePersonFreesTheExtension()
         Search("23")
         m_Dialogs.Answer(DialogResult.Yes).Answer(DialogResult.OK)

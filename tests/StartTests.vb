@@ -30,6 +30,26 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub LastCablingRowLiesInsideItsPanelAndTheCableEditorIconTakesAClick()
+        Using form As Form = StartTelMain()
+            Find(Of ComboBox)(form, "cbAnlagen").SelectedValue = 1
+            SearchExtension(form, "23")
+            Dim panel = Find(Of TableLayoutPanel)(form, "tlpVerkabelung")
+            Dim icon = Find(Of Control)(form, "pbKabelEdit")
+            For Each control As Control In {Find(Of Control)(form, "cbVerteilerNr"), icon}
+                Assert.True(panel.ClientRectangle.Contains(control.Bounds), control.Name & " " & control.Bounds.ToString() & " outside " & panel.ClientRectangle.ToString())
+            Next
+            ' What a click on the icon's middle hits: the icon, not a panel lying over it.
+            Dim point As Point = icon.PointToScreen(New Point(icon.Width \ 2, icon.Height \ 2))
+            Dim hit As Control = form
+            While hit.GetChildAtPoint(hit.PointToClient(point)) IsNot Nothing
+                hit = hit.GetChildAtPoint(hit.PointToClient(point))
+            End While
+            Assert.Same(icon, hit)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadOnlyPolicyHidesEditing()
         DRARALIOSecurityProvider.Access = "read"
         Using form As Form = StartTelMain()

@@ -25,6 +25,15 @@ Namespace Global.TORTERIO
             Return New BoundRowCollection(Me)
         End Function
 
+        ''' <summary>
+        ''' When the focus leaves the grid, .NET's grid ends the current row's edit in its data source;
+        ''' Mono's leaves it pending until another row is entered.
+        ''' </summary>
+        Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
+            MyBase.OnValidating(e)
+            If Not e.Cancel AndAlso EndEdit() AndAlso DataSource IsNot Nothing Then BindingContext(DataSource, DataMember).EndCurrentEdit()
+        End Sub
+
         Private Class BoundRowCollection
             Inherits DataGridViewRowCollection
 

@@ -14,6 +14,20 @@ Namespace Global.TORTERIO.PlugInLib
         ''' <summary>Called by the host when the current room document changes.</summary>
         Public Overridable Sub XMLDocChanged(ByVal CurrXMLDoc As XMLDoc)
         End Sub
+
+        ''' <summary>
+        ''' Keeps the plug-in's designed sizes. They fit its font as .NET measures it (AutoScaleDimensions),
+        ''' so .NET does not scale it at 96 dpi; Mono measures a substitute font that differs from machine
+        ''' to machine and would scale by that.
+        ''' </summary>
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        End Sub
+
+        Protected Overrides ReadOnly Property ScaleChildren As Boolean
+            Get
+                Return False
+            End Get
+        End Property
     End Class
 
     ''' <summary>One call of PublishInformation, as the manager received it.</summary>
