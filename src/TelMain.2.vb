@@ -511,6 +511,8 @@ Partial Public Class TelMain
         Me.cbVerteilerNr.SelectedValue = dr("verteilerNr").ToString
         FillVerteilerKabelCombo()
         Me.cbVerteilerkabel.SelectedValue = dr("verteilerkabel1").ToString
+        ' A cable that is not in the list selects none, as for the handset type.
+        If Me.cbVerteilerkabel.SelectedValue & "" <> dr("verteilerkabel1").ToString Then Me.cbVerteilerkabel.SelectedIndex = -1
         Me.tbPaar2.Text = dr("paar2").ToString
         Me.tbVerteilerkabel3.Text = dr("verteilerkabel2").ToString
         Me.tbPaar3.Text = dr("paar3").ToString

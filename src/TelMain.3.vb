@@ -365,11 +365,19 @@ Partial Public Class TelMain
       myForm.Text = " Kabel bearbeiten..."
       If myForm.ShowDialog(ParentForm) = DialogResult.OK Then
          ' The cable list's key is cleared, so that it is loaded again with the distributors; the
-         ' extension's cable is selected again.
+         ' reloaded distributors select their first one, so the extension's distributor, cable and
+         ' inserts are selected again, and the room numbers follow the cable.
+         Dim verteiler As String = cbVerteilerNr.SelectedValue & ""
          Dim kabel As String = cbVerteilerkabel.SelectedValue & ""
+         Dim insert As String = cbInsert.SelectedValue & ""
+         Dim insertTyp As String = cbInsertType.SelectedValue & ""
          cbVerteilerkabel.Tag = Nothing
          FillVerteilerCombo()
+         cbVerteilerNr.SelectedValue = verteiler
          cbVerteilerkabel.SelectedValue = kabel
+         cbVerteilerkabel_SelectedIndexChanged(cbVerteilerkabel, EventArgs.Empty)
+         cbInsert.SelectedValue = insert
+         cbInsertType.SelectedValue = insertTyp
       End If
 
    End Sub

@@ -247,6 +247,18 @@ Public Class DialogTests
         Dim combo = Find(Of ComboBox)(m_Form, "cbVerteilerkabel")
         Assert.Equal({"K1", "K2", "K3", "K30"}, combo.Items.Cast(Of Object)().Select(Function(i) combo.GetItemText(i)))
         Assert.Equal("K2", combo.Text)
+        Assert.Equal("RB-101", Find(Of Label)(m_Form, "lbRaumbuchEnd").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ExtensionKeepsItsDistributorAndCableAfterTheCableEditor()
+        Search("26")
+        m_Dialogs.Dialog(Sub(f) Press(f, "cmdSave")).Answer(DialogResult.OK)
+        Open("pbKabelEdit")
+        Assert.Equal({"V2", "K10", "1", "TYP1", "RB-200"}, {"cbVerteilerNr", "cbVerteilerkabel", "cbInsert", "cbInsertType", "lbRaumbuchEnd"}.Select(Function(n) Find(Of Control)(m_Form, n).Text))
+        m_Dialogs.Answer(DialogResult.OK)
+        Press(m_Form, "cmdSave")
+        Assert.Equal("V2 K10 1 TYP1", Db.Scalar("SELECT verteilernr || ' ' || verteilerkabel1 || ' ' || tinsert || ' ' || inserttyp FROM t_telefon WHERE klappe = '26'"))
     End Sub
 
     <Fact>

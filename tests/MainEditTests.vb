@@ -52,15 +52,17 @@ Public Class MainEditTests
     End Sub
 
     <Fact>
-    Public Sub ExtensionWithoutHandsetTypeShowsAndKeepsNone()
-        Search("23")
+    Public Sub ExtensionWithoutHandsetTypeOrCableShowsAndKeepsNone()
+        ' 24 (V1, K2) gets a handset type, so that both lists had another entry selected before 28.
+        Db.Execute("UPDATE t_telefon SET apparatetyp = 'OpenStage 40' WHERE klappe = '24'")
+        Db.Execute("INSERT INTO t_telefon (anlageid, hauptnummer, klappe, klappenbezeichnung, raumohneperson, verteilernr, tinsert, inserttyp) VALUES (1, '100', '28', 'Flur', true, 'V1', '1', 'TYP1')")
         Search("24")
-        Assert.Equal("", Control(Of ComboBox)("cbApparateType").Text)
-        Assert.Equal("", Control(Of Label)("lbHersteller").Text)
+        Search("28")
+        Assert.Equal({"", "", ""}, {Control(Of ComboBox)("cbApparateType").Text, Control(Of Label)("lbHersteller").Text, Control(Of ComboBox)("cbVerteilerkabel").Text})
         m_Dialogs.Answer(DialogResult.OK)
         Control(Of Button)("cmdSave").PerformClick()
         Assert.Equal({"Speicherung erfolgreich"}, m_Dialogs.Messages)
-        Assert.Equal(" ", Db.Scalar("SELECT coalesce(apparatetyp, '') || ' ' || coalesce(apparatehersteller, '') FROM t_telefon WHERE klappe = '24'"))
+        Assert.Equal(" V1 ", Db.Scalar("SELECT coalesce(apparatetyp, '') || coalesce(apparatehersteller, '') || ' ' || verteilernr || ' ' || coalesce(verteilerkabel1, '') FROM t_telefon WHERE klappe = '28'"))
     End Sub
 
     <Fact>
