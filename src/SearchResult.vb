@@ -53,10 +53,10 @@ Public Class SearchResult
         Select Case Criteria
             Case SuchKriterium.Normal
                 ' Only the first row decides the result for a normal search.
-                If dt.Rows(0)("PNR").ToString = String.Empty AndAlso dt.Rows(0)("RaumOhnePerson").ToString <> "0" Then
+                If dt.Rows(0)("PNR").ToString = String.Empty AndAlso dt.Rows(0)("RaumOhnePerson") <> 0 Then
                     m_Result = SuchErgebnis.AllgRaum
                     Exit Sub
-                ElseIf dt.Rows(0)("PNR").ToString = String.Empty AndAlso dt.Rows(0)("RaumOhnePerson") <> 0 Then
+                ElseIf dt.Rows(0)("PNR").ToString = String.Empty AndAlso dt.Rows(0)("RaumOhnePerson") = 0 Then
                     m_Result = SuchErgebnis.KlappeOnly
                     Exit Sub
                 Else
@@ -74,7 +74,9 @@ Public Class SearchResult
     End Sub
 
     Public Function GetDRFromID(ID As String) As DataRow
-        ' Linear scan that returns the first row whose RID matches, or Nothing when none does.
+        ' Linear scan that returns the first row whose RID matches, or Nothing when none does or
+        ' there is no table.
+        If m_dt Is Nothing Then Return Nothing
         For Each dr As DataRow In m_dt.Rows
             If dr("RID") = ID Then Return dr
         Next

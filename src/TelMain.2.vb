@@ -186,9 +186,9 @@ Partial Public Class TelMain
             ' Example: main number 100, extension 23, label "Empfang", PNR 42, IDENT "X" give
             ' "10023 - Empfang - 42 - X".
             Dim Cap As String = dr("hauptnummer") & dr("klappe")
-            ' RID is ID followed by PNR, e.g. ID 17 with PNR 42 gives "1742", and with no PNR
-            ' "17". GetDRFromID is called with this value.
-            dr("RID") = dr("ID") & dr("PNR")
+            ' RID is ID and PNR joined by "-", e.g. ID 17 with PNR 42 gives "17-42", and with no
+            ' PNR "17-". GetDRFromID is called with this value.
+            dr("RID") = dr("ID") & "-" & dr("PNR")
             If dr("klappenbezeichnung") & "" <> String.Empty Then
                 Cap &= " - " & dr("klappenbezeichnung")
             End If
@@ -534,6 +534,7 @@ Partial Public Class TelMain
             m_datasource.CloseConnection()
             Me.cbVerteilerNr.Tag = m_AnlageId.ToString
         Catch ex As Exception
+            MsgBox("Fehler beim Laden der Verteiler!" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "")
         Finally
             If Not m_datasource Is Nothing Then
                 m_datasource.CloseConnection()

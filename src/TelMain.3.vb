@@ -86,9 +86,9 @@ Partial Public Class TelMain
 
             ' The first five characters are the EQU group and match Left(an_equ,5) in
             ' FillEQUCombo. Setting cbEqu fires its change handler, which reloads cbEquGanz before
-            ' the full EQU is selected on the next line. An EQU shorter than five characters
-            ' throws here, and the empty Catch then skips FillEQUDaTyp.
-            cbEqu.SelectedValue = dr.Item("EQU").ToString.Substring(0, 5)
+            ' the full EQU is selected on the next line. An EQU shorter than five characters is
+            ' taken whole.
+            cbEqu.SelectedValue = Mid(dr.Item("EQU").ToString, 1, 5)
             cbEquGanz.SelectedValue = dr.Item("EQU").ToString
          End If
          FillEQUDaTyp()
@@ -341,6 +341,7 @@ Partial Public Class TelMain
          FillApparateCombo()
          cbApparateType.SelectedValue = apparateTyp
       End If
+      myForm.Dispose()
 
    End Sub
 
@@ -352,6 +353,7 @@ Partial Public Class TelMain
       myForm.Text = "Anlage bearbeiten..."
 
       myForm.ShowDialog(ParentForm)
+      myForm.Dispose()
 
 
    End Sub
@@ -379,19 +381,21 @@ Partial Public Class TelMain
          cbInsert.SelectedValue = insert
          cbInsertType.SelectedValue = insertTyp
       End If
+      myForm.Dispose()
 
    End Sub
 
    Private Sub pbAnlageEdit_Click(sender As Object, e As EventArgs) Handles pbAnlageEdit.Click
       Dim myForm As New telAnlagenEdit(m_datasource, cbAnlagen.SelectedValue)
       Dim frmMain As New Form
-      frmMain.StartPosition = FormStartPosition.CenterParent
+      myForm.StartPosition = FormStartPosition.CenterParent
       myForm.Dock = DockStyle.Fill
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = "Anlagen bearbeiten..."
       If myForm.ShowDialog(ParentForm) = DialogResult.OK Then
          FillAnlagenCombo()
       End If
+      myForm.Dispose()
 
    End Sub
 
@@ -414,7 +418,7 @@ Partial Public Class TelMain
             AddParameter(cmd, "@id", result)
             ' PAAR1 must be read before the DELETE below, because once the row is gone the value
             ' can no longer be offered.
-            Dim Paardrinn As String = cmd.ExecuteScalar()
+            Dim Paardrinn As String = cmd.ExecuteScalar() & ""
             If Paardrinn <> String.Empty AndAlso MsgBox("Wollen Sie bereits definierte PAAR1 (" & Paardrinn & ") übernehmen?", vbQuestion + vbYesNo, "Paar1 übernehmen...") = MsgBoxResult.Yes Then
                tbPaar1.Text = Paardrinn
             End If
@@ -525,6 +529,7 @@ Partial Public Class TelMain
          tbHauptnummer.Text = GetAktuelleHauptNummer()
          NeueSuche()
       End If
+      myForm.Dispose()
    End Sub
 
    Private Sub llbPerson_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbPerson.LinkClicked
@@ -539,6 +544,7 @@ Partial Public Class TelMain
          tbHauptnummer.Text = GetAktuelleHauptNummer()
          NeueSuche()
       End If
+      myForm.Dispose()
    End Sub
 
    Private Sub llbPersonAndKlappe_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbPersonAndKlappe.LinkClicked
@@ -553,6 +559,7 @@ Partial Public Class TelMain
          tbHauptnummer.Text = GetAktuelleHauptNummer()
          NeueSuche()
       End If
+      myForm.Dispose()
    End Sub
 
 End Class

@@ -20,9 +20,9 @@ Partial Public Class TelMain
                 Dim ocmd As System.Data.Common.DbCommand = m_datasource.Connection.CreateCommand
 
                 'Person aus Klappentabelle löschen
-                Dim klappenquery As String = "delete from ixtelefonbuch where pnr='" & SqlLiteral(GetAktuellePNR()) & "' and anlageid=" & m_AnlageId
-                ' The delete filters only on PNR and installation, so the person is removed from
-                ' every extension of this installation, not only the one shown.
+                Dim klappenquery As String = "delete from ixtelefonbuch where pnr='" & SqlLiteral(GetAktuellePNR()) & "' and anlageid=" & m_AnlageId & " and hauptnummer='" & SqlLiteral(GetAktuelleHauptNummer()) & "' and klappe='" & SqlLiteral(GetAktuelleKlappe()) & "'"
+                ' The delete filters on PNR, installation, main number and extension, so the person
+                ' is removed only from the extension shown.
                 ocmd.CommandText = klappenquery
                 'Ausführen
                 ocmd.ExecuteNonQuery()
@@ -43,12 +43,10 @@ Partial Public Class TelMain
                 NeueSuche()
 
             Catch ex As Exception
-
+                MsgBox("Fehler beim Entfernen der Person!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Finally
 
-                ' The Catch shows no message, so a failed delete leaves the user without feedback.
-                ' Finally still closes the connection, also after the close already done on
-                ' success.
+                ' Finally closes the connection, also after the close already done on success.
                 If Not m_datasource Is Nothing Then m_datasource.CloseConnection()
 
             End Try
@@ -95,7 +93,7 @@ Partial Public Class TelMain
             NeueSuche()
 
         Catch ex As Exception
-
+            MsgBox("Fehler bei der Zuweisung!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
 
             If Not m_datasource Is Nothing Then m_datasource.CloseConnection()
@@ -124,6 +122,7 @@ Partial Public Class TelMain
         freierLeitungsweg.StartPosition = FormStartPosition.CenterParent
         ' The dialog is modal over the parent form.
         freierLeitungsweg.ShowDialog(ParentForm)
+        freierLeitungsweg.Dispose()
 
     End Sub
 
@@ -199,9 +198,9 @@ Partial Public Class TelMain
 
                 ' Quotes are doubled by hand, the same way SqlLiteral does it.
                 cmd.CommandText = "SELECT ID FROM T_TELEFON WHERE KLAPPE='" & sNewKLAPPE.Replace("'", "''") & "' AND HAUPTNUMMER='" & SqlLiteral(GetAktuelleHauptNummer()) & "'"
-                cmd.CommandText &= " AND ANLAGEID=" & m_AnlageId
-                ' ExecuteScalar gives Nothing when no row matches the new number within this main
-                ' number and installation.
+                cmd.CommandText &= " AND ANLAGEID=" & m_AnlageId & " AND KLAPPE<>'" & SqlLiteral(GetAktuelleKlappe()) & "'"
+                ' ExecuteScalar gives Nothing when no other row matches the new number within this
+                ' main number and installation; the current number itself is kept, not overwritten.
                 IDNEU = cmd.ExecuteScalar
 
                 ' IDNEU is Nothing when no extension with the new number exists, so OrElse skips
@@ -297,6 +296,7 @@ Partial Public Class TelMain
         importexport.Icon = System.Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
 
         importexport.ShowDialog(ParentForm)
+        importexport.Dispose()
 
     End Sub
 
@@ -361,6 +361,7 @@ Partial Public Class TelMain
 
             MsgBox("durch")
         Catch ex As Exception
+            MsgBox("Fehler beim Datenabgleich!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub

@@ -49,6 +49,12 @@ Public Class MainEditTests
                      {"klappenbezeichnung", "dosennr", "apparatetyp", "apparatehersteller", "paar1", "equ", "da", "typ", "verteilernr", "verteilerkabel1", "raumbuchverteiler"}.Select(Function(c) row(c).ToString()))
         Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM t_telefon WHERE klappe IS NULL"))
         Assert.Equal("0170-9", Db.Scalar("SELECT handy FROM ixtelefonbuch WHERE pnr = 42"))
+        ' One without PAAR1 is taken over without the question.
+        Db.Execute("INSERT INTO t_telefon (anlageid, verteilernr, verteilerkabel1) VALUES (1, 'V1', 'K1')")
+        m_Dialogs.Answer(DialogResult.OK)
+        Control(Of Button)("cmdSave").PerformClick()
+        Assert.Equal("Speicherung erfolgreich", m_Dialogs.Messages.Last())
+        Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM t_telefon WHERE klappe IS NULL"))
     End Sub
 
     <Fact>
@@ -67,11 +73,13 @@ Public Class MainEditTests
 
     <Fact>
     Public Sub RemovingThePersonFreesTheExtension()
+        ' The person's other extension keeps the person.
+        Db.Execute("INSERT INTO ixtelefonbuch (pnr, hauptnummer, klappe, anlageid) VALUES (42, '100', '25', 1)")
         Search("23")
         m_Dialogs.Answer(DialogResult.Yes).Answer(DialogResult.OK)
         ClickLink("llbPersonEntfernen")
         Assert.Equal("Person wurde erfolgreich entfernt.", m_Dialogs.Messages.Last())
-        Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM ixtelefonbuch WHERE pnr = 42"))
+        Assert.Equal("25", Db.Scalar("SELECT string_agg(klappe, ',') FROM ixtelefonbuch WHERE pnr = 42"))
         Assert.Equal({"10023 - Empfang - Neue Klappe"}, Results())
     End Sub
 
@@ -102,6 +110,10 @@ Public Class MainEditTests
     <Fact>
     Public Sub ExtensionNumberChangeMovesTheExtensionAndItsPerson()
         Search("23")
+        ' Its own number keeps the extension and its person.
+        m_Dialogs.Input("23").Answer(DialogResult.OK)
+        ClickLink("llbChangeKlappe")
+        Assert.Equal("Empfang 42", Db.Scalar("SELECT string_agg(klappenbezeichnung || ' ' || pnr, ',') FROM t_telefon JOIN ixtelefonbuch USING (klappe) WHERE klappe = '23'"))
         m_Dialogs.Input("28").Answer(DialogResult.OK)
         ClickLink("llbChangeKlappe")
         Assert.Equal("Klappe wurde erfolgreich geändert!", m_Dialogs.Messages.Last())

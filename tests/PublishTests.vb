@@ -39,8 +39,8 @@ Public Class PublishTests
     Public Sub DocumentChangePublishesTheReadableFloorsRooms()
         DRARALIOSecurityProvider.NoReadAccess = "000014-001-107"
         TorterioHost.Program.ChangeDocument(PlugIn(), DataFile("Raeume.xml"))
-        Assert.Equal({"000014-001-106-0001: TELVertKabel2=K3,TELVertKabel1=K1,TELVertNr=V1,TELVertNUTZUNG=,TELVertTSNR=T-1.03,TELVertRBNR=RB-102",
-                      "000014-001-106-0002: TELVertKabel1=K2,TELVertNr=V1,TELVertNUTZUNG=,TELVertTSNR=T-1.03,TELVertRBNR=RB-102"}, Published())
+        Assert.Equal({"000014-001-106-0001: TELVertKabel2=K3,TELVertKabel1=K1,TELVertNr=V1,TELVertNUTZUNG=Technik,TELVertTSNR=T-1.03,TELVertRBNR=RB-102",
+                      "000014-001-106-0002: TELVertKabel1=K2,TELVertNr=V1,TELVertNUTZUNG=Technik,TELVertTSNR=T-1.03,TELVertRBNR=RB-102"}, Published())
         Assert.Equal("Eigenschaftenfärbung/FLMan", m_Manager.Published.Last().Collector & "/" & m_Manager.Published.Last().Manager)
     End Sub
 
@@ -52,7 +52,7 @@ Public Class PublishTests
         TorterioHost.Program.ChangeDocument(PlugIn(), DataFile("Raeume.xml"))
         Assert.Equal(3, first)
         Assert.Equal({"000014-001-106-0001: -", "000014-001-106-0001: -", "000014-001-106-0002: -", "000014-001-107-0001: -",
-                      "000014-001-107-0001: TELVertKabel1=K10,TELVertNr=V2,TELVertNUTZUNG=,TELVertTSNR=T-2.02,TELVertRBNR=RB-201"}, Published().Skip(first))
+                      "000014-001-107-0001: TELVertKabel1=K10,TELVertNr=V2,TELVertNUTZUNG=Technik,TELVertTSNR=T-2.02,TELVertRBNR=RB-201"}, Published().Skip(first))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

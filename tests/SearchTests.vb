@@ -69,6 +69,17 @@ Public Class SearchTests
         Assert.Equal({"10026 - Büro Mustermann - 43 - EM"}, Results())
         Search("100", "", 2, "büro*")
         Assert.Equal({"10027 - Büro Klein - Neue Klappe", "10026 - Büro Mustermann - 43 - EM"}, Results())
+        ' Each row loads its own data, also where ID and PNR run together: 23 (ID 1, PNR 42) and ID 142.
+        Db.Execute("INSERT INTO t_telefon (id, anlageid, hauptnummer, klappe, klappenbezeichnung, raumohneperson) VALUES (142, 1, '100', '29', 'Empfang 2', false)")
+        Search("100", "", 2, "Empf*")
+        Dim list = Find(Of ListBox)(m_Form, "lbPersonen")
+        Dim loaded As New List(Of String)
+        For i As Integer = 0 To list.Items.Count - 1
+            list.SelectedIndex = i
+            Pump()
+            loaded.Add(list.GetItemText(list.SelectedItem) & ": " & Text("tbKlappenbez"))
+        Next
+        Assert.Equal({"10023 - Empfang - 42 - HM: Empfang", "10029 - Empfang 2 - Neue Klappe: Empfang 2"}, loaded)
     End Sub
 
     <Fact>
@@ -146,9 +157,9 @@ Public Class SearchTests
                    End Function
         Assert.Equal(SuchErgebnis.AllgRaum, New SearchResult(rows(DBNull.Value, True), SuchKriterium.Normal, "24", "100").Result)
         Assert.Equal(SuchErgebnis.Personen, New SearchResult(rows(42, False), SuchKriterium.Normal, "23", "100").Result)
-        ' An extension without a person and without the flag is listed like the general room.
+        ' An extension without a person and without the flag is an extension only.
         Dim free As New SearchResult(rows(DBNull.Value, DBNull.Value), SuchKriterium.Normal, "25", "100")
-        Assert.NotEqual(SuchErgebnis.Personen, free.Result)
+        Assert.Equal(SuchErgebnis.KlappeOnly, free.Result)
         Assert.Equal(False, free.Data.Rows(0)("RaumOhnePerson"))
         Assert.Equal(SuchErgebnis.Personen, New SearchResult(rows(DBNull.Value, False), SuchKriterium.Person, "M%", "100").Result)
         Assert.Equal(SuchErgebnis.PersonenKlappen, New SearchResult(rows(42, False), SuchKriterium.Klappenbezchnung, "B%", "100").Result)

@@ -72,8 +72,8 @@ Public Class TELDataProvider
                 Exit Try
             End If
             Dim statement As String = " declare @tabRBNR_to_RKV_ID table (RAUMBUCHNUMMER nvarchar(300),RKV_ID  nvarchar(300),TUERSNR  nvarchar(300), NUTZUNG nvarchar(400))" & vbNewLine
-            statement = statement & "insert into @tabRBNR_to_RKV_ID (RAUMBUCHNUMMER,RKV_ID,TUERSNR)" & vbNewLine
-            statement = statement & "select RAUMBUCHNUMMER, RKV_ID, TUERSNR" & vbNewLine
+            statement = statement & "insert into @tabRBNR_to_RKV_ID (RAUMBUCHNUMMER,RKV_ID,TUERSNR,NUTZUNG)" & vbNewLine
+            statement = statement & "select RAUMBUCHNUMMER, RKV_ID, TUERSNR, NUTZUNG" & vbNewLine
             statement = statement & "from QRR_RAUM" & vbNewLine
             statement = statement & "where left(rkv_id,14) in (" & allowedIds & ")" & vbNewLine
 
@@ -93,7 +93,7 @@ Public Class TELDataProvider
             PublishData(dt.Select())
 
         Catch ex As Exception
-
+            LogHandler.ShowError(GetType(TELDataProvider), "Fehler beim Veröffentlichen der Telefondaten!", ex)
         End Try
 
 
