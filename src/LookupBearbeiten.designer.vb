@@ -117,6 +117,7 @@ Partial Class LookupBearbeiten
         Me.dgLookup.AllowUserToDeleteRows = False
         Me.dgLookup.AllowUserToResizeRows = False
         DataGridViewCellStyle3.BackColor = System.Drawing.Color.Cornsilk
+        Me.dgLookup.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle3
         Me.dgLookup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgLookup.BackgroundColor = System.Drawing.Color.White
@@ -128,6 +129,7 @@ Partial Class LookupBearbeiten
         DataGridViewCellStyle4.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(185, Byte), Integer), CType(CType(151, Byte), Integer))
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgLookup.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
         Me.dgLookup.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgLookup.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colKategorie, Me.colWiShort, Me.colWiLong, Me.colDelLookup, Me.DataGridViewTextBoxColumn10, Me.colLookupShortH})
         Me.TableLayoutPanel1.SetColumnSpan(Me.dgLookup, 2)
@@ -138,6 +140,7 @@ Partial Class LookupBearbeiten
         DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.Khaki
         DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgLookup.DefaultCellStyle = DataGridViewCellStyle5
         Me.dgLookup.EnableHeadersVisualStyles = False
         Me.dgLookup.Location = New System.Drawing.Point(115, 124)
         Me.dgLookup.Margin = New System.Windows.Forms.Padding(0)

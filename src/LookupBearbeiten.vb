@@ -85,8 +85,9 @@ Public Class LookupBearbeiten
                             ' Create a Command object bound to the open connection
                             Dim c As System.Data.Common.DbCommand = m_datasource.Connection.CreateCommand
 
-                            ' Uses the short value currently shown in the grid cell as the key.
-                            Dim strSQL As String = "delete from wi_lookup where type='" & SqlText(m_WiType) & "' and short='" & SqlText(row.Cells("colWiShort").Value.ToString) & "'"
+                            ' Uses the short value as loaded (short_alt) as the key, so an unsaved
+                            ' edit of the cell does not change which row is deleted.
+                            Dim strSQL As String = "delete from wi_lookup where type='" & SqlText(m_WiType) & "' and short='" & SqlText(DirectCast(row.DataBoundItem, DataRowView)("short_alt").ToString) & "'"
 
                             c.CommandText = strSQL
                             c.Transaction = t
@@ -124,8 +125,8 @@ Public Class LookupBearbeiten
 
 
                 m_datasource.OpenConnection()
-                ' The insert only runs when no existing row has the same short and long pair.
-                If m_datasource.RunQuery("select count(short) as cnt from wi_lookup where short='" & SqlText(tbLookupShort.Text) & "' and long='" & SqlText(tbLookupLong.Text) & "'").Rows(0).Item("cnt") = 0 Then
+                ' The insert only runs when no row of this type has the same short and long pair.
+                If m_datasource.RunQuery("select count(short) as cnt from wi_lookup where type='" & SqlText(m_WiType) & "' and short='" & SqlText(tbLookupShort.Text) & "' and long='" & SqlText(tbLookupLong.Text) & "'").Rows(0).Item("cnt") = 0 Then
                     'TRANSAKTION BEGINN
                     Dim t As System.Data.Common.DbTransaction = m_datasource.Connection.BeginTransaction
                     ' Create a Command object bound to the open connection
@@ -175,7 +176,7 @@ Public Class LookupBearbeiten
             Dim sqlCommand As String
             ' The placeholders are plain text tokens inside quotes and are filled in by Replace,
             ' not by command parameters, so each value must go through SqlText first.
-            sqlCommand = "update wi_lookup set short='@short', long='@long' where short='@s_alt'"
+            sqlCommand = "update wi_lookup set short='@short', long='@long' where short='@s_alt' and type='" & SqlText(m_WiType) & "'"
 
             Dim c As System.Data.Common.DbCommand
 
@@ -202,6 +203,9 @@ Public Class LookupBearbeiten
 
                         c.ExecuteNonQuery()
                         t.Commit()
+                        ' The saved short label is the key of the next update.
+                        row("short_alt") = row("short")
+                        row.AcceptChanges()
                 End Select
             Next
 

@@ -225,6 +225,7 @@ Partial Class TelApparateEdit
         DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(185, Byte), Integer), CType(CType(151, Byte), Integer))
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgApparate.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle3
         Me.dgApparate.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgApparate.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colATyp, Me.colAHersteller, Me.colDelApparat, Me.DataGridViewTextBoxColumn10, Me.colATypID})
         Me.TableLayoutPanel1.SetColumnSpan(Me.dgApparate, 3)

@@ -45,11 +45,10 @@ Public Class TelApparateEdit
         ' A negative index means a header was clicked; those clicks are ignored.
         If (e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0) Then
             Dim row As DataGridViewRow = Me.dgApparate.Rows(e.RowIndex)
-            ' The usage count runs before the column is checked, so a model still used in
-            ' t_telefon is never deleted. Single quotes are doubled so the value stays one SQL
-            ' literal.
+            ' The usage count runs only for the delete column, so a model still used in t_telefon
+            ' is never deleted. Single quotes are doubled so the value stays one SQL literal.
             Dim apparattypcheck As String = "select count(apparatetyp) as cntA from t_telefon where apparatetyp='" & row.Cells("colATypID").Value.ToString.Replace("'", "''") & "'"
-            If CDbl(m_datasource.RunQuery(apparattypcheck).Rows(0)("cntA").ToString) > 0 Then
+            If Me.dgApparate.Columns(e.ColumnIndex).Name = colDelApparat.Name AndAlso CDbl(m_datasource.RunQuery(apparattypcheck).Rows(0)("cntA").ToString) > 0 Then
                 MsgBox("Der Apparat ist noch einer Klappe zugeordnet!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
             Else
                 If Me.dgApparate.Columns(e.ColumnIndex).Name = colDelApparat.Name Then
@@ -164,8 +163,17 @@ Public Class TelApparateEdit
                                             ' The where clause uses the loaded key, so a renamed
                                             ' type still matches its stored row.
                                             cmdAddString = cmdAddString.Replace("@save_alt", index_row("apparatetyp_alt").ToString.Replace("'", "''"))
-                                            cmd.CommandText = cmdAddString
-                                            cmd.ExecuteNonQuery()
+                                            ' A new type that another row already has is refused.
+                                            If m_datasource.RunQuery("select count(apparatetyp) as cnt from t_telefon_apparate where apparatetyp='" & index_row("apparatetyp").ToString.Replace("'", "''") & "' and apparatetyp<>'" & index_row("apparatetyp_alt").ToString.Replace("'", "''") & "'").Rows(0)("cnt") > 0 Then
+                                                MsgBox("Eintrag(Typ) schon vorhanden", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+                                                bEingabeOK = False
+                                            Else
+                                                cmd.CommandText = cmdAddString
+                                                cmd.ExecuteNonQuery()
+                                                ' The saved type is the key of the next update.
+                                                index_row("apparatetyp_alt") = index_row("apparatetyp")
+                                                index_row.AcceptChanges()
+                                            End If
                                         Else
                                             MsgBox("Apparatehersteller muß ausgefüllt sein!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
                                         End If

@@ -116,6 +116,7 @@ Public Class TelKabelEdit
 
             m_datasource.CloseConnection()
         Catch ex As Exception
+            MsgBox("Beim Laden der Filter ist ein Fehler aufgetreten", MsgBoxStyle.Critical)
         Finally
             If (m_datasource IsNot Nothing) Then
                 m_datasource.CloseConnection()
@@ -332,6 +333,7 @@ Public Class TelKabelEdit
 
             m_datasource.CloseConnection()
         Catch ex As Exception
+            MsgBox("Beim Laden der Verteiler ist ein Fehler aufgetreten", MsgBoxStyle.Critical)
         Finally
             If (m_datasource IsNot Nothing) Then
                 m_datasource.CloseConnection()
@@ -365,6 +367,7 @@ Public Class TelKabelEdit
 
             m_datasource.CloseConnection()
         Catch ex As Exception
+            MsgBox("Beim Laden der Kabel ist ein Fehler aufgetreten", MsgBoxStyle.Critical)
         Finally
             If (m_datasource IsNot Nothing) Then
                 m_datasource.CloseConnection()

@@ -74,6 +74,7 @@ Public Class TelNeuanlageKlappe
                 MsgBox("Für eine Neuanlage müssen alle Felder ausgefüllt werden", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            MsgBox("Fehler bei der Neuanlage der Klappe!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             If Not m_datasource Is Nothing Then
                 m_datasource.CloseConnection()
@@ -106,6 +107,7 @@ Public Class TelNeuanlageKlappe
             Me.DialogResult = DialogResult.OK
             Me.Close()
         Catch ex As Exception
+            MsgBox("Die Klappe wurde nicht angelegt!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             If Not m_datasource Is Nothing Then
                 m_datasource.CloseConnection()

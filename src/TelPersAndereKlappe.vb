@@ -60,8 +60,9 @@ Public Class TelPersAndereKlappe
 
                         Dim myCMD As System.Data.Common.DbCommand = m_datasource.Connection.CreateCommand
 
-                        ' This update and the next run as separate commands. If the second one
-                        ' fails, the extension stays marked occupied.
+                        ' This update and the next run in one transaction, so a failure of the
+                        ' second one leaves the extension as it was.
+                        myCMD.Transaction = m_datasource.Connection.BeginTransaction
                         sqlabfrage = "update t_telefon set raumohneperson='False' where klappe='" & Replace(tbKlappe.Text, "'", "''") & "' and hauptnummer='" & Replace(CStr(cbHauptnummer.SelectedValue), "'", "''") & "' and anlageid=" & cbAnlagename.SelectedValue
                         myCMD.CommandText = sqlabfrage
                         myCMD.ExecuteNonQuery()
@@ -71,6 +72,7 @@ Public Class TelPersAndereKlappe
                         sqlabfrage = "update ixtelefonbuch set klappe='" & Replace(tbKlappe.Text, "'", "''") & "', hauptnummer='" & Replace(CStr(cbHauptnummer.SelectedValue), "'", "''") & "', anlageid=" & cbAnlagename.SelectedValue & " where pnr='" & Replace(m_aktuellePnr, "'", "''") & "' and anlageid=" & m_AnlageId
                         myCMD.CommandText = sqlabfrage
                         myCMD.ExecuteNonQuery()
+                        myCMD.Transaction.Commit()
                         m_datasource.CloseConnection()
                         MsgBox("Zuweisung war efolgreich", MsgBoxStyle.Information)
                         ' Setting OK closes the modal dialog. Setting None in the Catch keeps it

@@ -112,13 +112,15 @@ Public Class TelPersonKlappeZuordnen
                         If MsgBox("Person ist bereits einer Klappe zugewiesen? Wollen Sie die Alte Zuweisung löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
                             DC = m_datasource.Connection.CreateCommand
                             ' Deleting every row for the person before the insert leaves exactly
-                            ' one entry, at this extension.
+                            ' one entry, at this extension; both in one transaction.
+                            DC.Transaction = m_datasource.Connection.BeginTransaction
                             Dim sqldel As String = "delete from ixTelefonbuch where pnr='" & SqlText(Replace(tbPerson.Tag, ";", "")) & "'"
                             DC.CommandText = sqldel
                             DC.ExecuteNonQuery()
                             Dim sqlinsert As String = "insert into ixTelefonbuch (pnr,klappe,hauptnummer,anlageid) values('" & SqlText(Replace(tbPerson.Tag, ";", "")) & "','" & SqlText(m_aktuelleKlappe) & "','" & SqlText(m_aktuelleHauptNr) & "'," & m_AnlageId & ")"
                             DC.CommandText = sqlinsert
                             DC.ExecuteNonQuery()
+                            DC.Transaction.Commit()
                             MsgBox("Neue Zuordnung gespeichert", MsgBoxStyle.Information)
                             DialogResult = DialogResult.OK
                         End If
@@ -135,6 +137,7 @@ Public Class TelPersonKlappeZuordnen
                 MsgBox("Bitte wählen Sie zuerst eine Person aus", MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
+            MsgBox("Zuordnung fehlgeschlagen!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             ' Runs on every path, including when no person was chosen.
             If Not m_datasource Is Nothing Then

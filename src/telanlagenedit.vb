@@ -62,6 +62,7 @@ Public Class telAnlagenEdit
             End If
 
         Catch ex As Exception
+            MsgBox("Fehler beim Anlegen der Anlage.", MsgBoxStyle.Exclamation)
         Finally
             ' The connection is closed on every path, including when an exception is thrown.
             If Not m_datasource Is Nothing Then
@@ -141,6 +142,7 @@ Public Class telAnlagenEdit
                             End If
 
                         Catch ex As Exception
+                            MsgBox("Fehler beim Löschen der Anlage.", MsgBoxStyle.Exclamation)
                         Finally
                             If Not m_datasource Is Nothing Then
                                 m_datasource.CloseConnection()
@@ -195,8 +197,8 @@ Public Class telAnlagenEdit
             If Not datarow.HasVersion(DataRowVersion.Original) OrElse e.FormattedValue.ToString.ToUpper <> datarow(colAnlageName.DataPropertyName, DataRowVersion.Original).ToString.ToUpper Then
                 For i As Integer = 0 To m_datatable.Rows.Count - 1
                     ' The name is compared, ignoring case, with every other row in the loaded
-                    ' table.
-                    If i <> e.RowIndex AndAlso m_datatable.Rows(i)(colAnlageName.DataPropertyName).ToString.ToUpper = e.FormattedValue.ToString.ToUpper Then
+                    ' table that is not deleted.
+                    If m_datatable.Rows(i) IsNot datarow AndAlso m_datatable.Rows(i).RowState <> DataRowState.Deleted AndAlso m_datatable.Rows(i)(colAnlageName.DataPropertyName).ToString.ToUpper = e.FormattedValue.ToString.ToUpper Then
                         MsgBox("Name ist in der Liste bereits vorhanden!", MsgBoxStyle.Exclamation, "")
                         e.Cancel = True
                         Exit For

@@ -70,10 +70,18 @@ Public Class DialogTests
                              Press(f, "cmdAddPers")
                              Fill(f, "tbKlappe", "99", "tbKlappenbez", "Empfang")
                              Press(f, "cmdAddPers")
-                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.No)
+                             ' Database errors of the insert and of the checks are reported.
+                             Db.Execute("ALTER TABLE t_telefon ADD CHECK (klappenbezeichnung <> 'Fehler')")
+                             Fill(f, "tbKlappenbez", "Fehler")
+                             Press(f, "cmdAddPers")
+                             Db.Execute("ALTER TABLE t_telefon RENAME TO t_telefon_weg")
+                             Press(f, "cmdAddPers")
+                             Db.Execute("ALTER TABLE t_telefon_weg RENAME TO t_telefon")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.No).Answer(DialogResult.OK).Answer(DialogResult.OK)
         Open("llbNeuanlage")
         Assert.Equal({"Klappenbezeichnung darf keine Sonderzeichen beinhalten!", "Klappe muß eine Zahl, und größer 0 sein",
-                      "Klappe ist schon vorhanden(T_Telefon)", "Klappenbezeichnung ist bereits vorhanden wollen Sie die Klappe trotzdem erstellen"}, m_Dialogs.Messages)
+                      "Klappe ist schon vorhanden(T_Telefon)", "Klappenbezeichnung ist bereits vorhanden wollen Sie die Klappe trotzdem erstellen",
+                      "Die Klappe wurde nicht angelegt!", "Fehler bei der Neuanlage der Klappe!"}, m_Dialogs.Messages.Select(Function(m) m.Split({vbCrLf}, StringSplitOptions.None)(0)))
         Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM t_telefon WHERE klappe = '99'"))
     End Sub
 
@@ -100,13 +108,18 @@ Public Class DialogTests
         m_Dialogs.Dialog(Sub(f)
                              Press(f, "cmdAddPers")
                              Press(f, "cmdObjManInt")
+                             ' A database error is reported and the dialog stays.
+                             Db.Execute("ALTER TABLE ixtelefonbuch ADD CONSTRAINT gesperrt CHECK (klappe <> '25')")
+                             Press(f, "cmdAddPers")
+                             Db.Execute("ALTER TABLE ixtelefonbuch DROP CONSTRAINT gesperrt")
                              Press(f, "cmdAddPers")
                          End Sub).Answer(DialogResult.OK).Dialog(Sub(selector)
                                                                      Find(Of ListBox)(selector, "lbPersonen").SelectedValue = 42
                                                                      Press(selector, "cmdOK")
-                                                                 End Sub).Answer(DialogResult.Yes).Answer(DialogResult.OK)
+                                                                 End Sub).Answer(DialogResult.Yes).Answer(DialogResult.OK).Answer(DialogResult.Yes).Answer(DialogResult.OK)
         Open("llbPerson")
-        Assert.Equal({"Bitte wählen Sie zuerst eine Person aus", "Person ist bereits einer Klappe zugewiesen? Wollen Sie die Alte Zuweisung löschen?", "Neue Zuordnung gespeichert"}, m_Dialogs.Messages)
+        Assert.Equal({"Bitte wählen Sie zuerst eine Person aus", "Person ist bereits einer Klappe zugewiesen? Wollen Sie die Alte Zuweisung löschen?", "Zuordnung fehlgeschlagen!",
+                      "Person ist bereits einer Klappe zugewiesen? Wollen Sie die Alte Zuweisung löschen?", "Neue Zuordnung gespeichert"}, m_Dialogs.Messages.Select(Function(m) m.Split({vbCrLf}, StringSplitOptions.None)(0)))
         Assert.Equal({"25"}, Column("SELECT klappe FROM ixtelefonbuch WHERE pnr = 42"))
     End Sub
 
@@ -147,11 +160,16 @@ Public Class DialogTests
         m_Dialogs.Dialog(Sub(f)
                              Dim grid = Find(Of DataGridView)(f, "dgAnlagen")
                              ClickCell(grid, RowOf(grid, "colAnlageName", "Anlage Ost"), "colDelAnlage")
+                             ' Another name edited after the removal, as the user types it.
+                             grid.CurrentCell = grid.Rows(RowOf(grid, "colAnlageName", "Zentrale")).Cells("colAnlageName")
+                             grid.BeginEdit(True)
+                             grid.EditingControl.Text = "Zentrale Nord"
+                             grid.CurrentCell = grid.Rows(RowOf(grid, "colAnlageName", "Außenstelle")).Cells("colAnlageName")
                              Press(f, "cmdSave")
                          End Sub).Answer(DialogResult.Yes).Answer(DialogResult.OK)
         Open("pbAnlageEdit")
         Assert.Equal({"Wollen Sie die Anlage wirklich löschen?", "Speicherung erfolgreich"}, m_Dialogs.Messages.Skip(1))
-        Assert.Empty(Column("SELECT anlageid FROM t_tel_anlagen WHERE anlagename = 'Anlage Ost'"))
+        Assert.Equal({"Außenstelle", "Zentrale Nord"}, Column("SELECT anlagename FROM t_tel_anlagen ORDER BY 1"))
     End Sub
 
     <Fact>
@@ -287,12 +305,17 @@ Public Class DialogTests
                              Press(f, "cmdAddApparat")
                              Dim grid = Find(Of DataGridView)(f, "dgApparate")
                              ClickCell(grid, RowOf(grid, "colATypID", "OpenScape"), "colDelApparat")
-                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 60"), "colAHersteller", "Siemens")
+                             ' A renamed type stays renamed when another row first fails and is then mended.
+                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 60"), "colATyp", "OpenStage 61")
+                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 40"), "colAHersteller", "")
                              Press(f, "cmdSave")
-                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.Yes).Answer(DialogResult.OK)
+                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 40"), "colAHersteller", "Unify")
+                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 61"), "colAHersteller", "Siemens")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.Yes).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
         Open("pbApparateEdit")
-        Assert.Equal({"Speicherung erfolgreich", "Wollen Sie den Apparat wirklich löschen?", "Liste der Apparate wurde aktuallisiert."}, m_Dialogs.Messages)
-        Assert.Equal({"OpenStage 40 Unify", "OpenStage 60 Siemens"}, Column("SELECT apparatetyp || ' ' || apparatehersteller FROM t_telefon_apparate ORDER BY 1"))
+        Assert.Equal({"Speicherung erfolgreich", "Wollen Sie den Apparat wirklich löschen?", "Typ/Hersteller muß ausgefüllt werden", "Ein Fehler ist beim Speichern aufgetreten!", "Liste der Apparate wurde aktuallisiert."}, m_Dialogs.Messages)
+        Assert.Equal({"OpenStage 40 Unify", "OpenStage 61 Siemens"}, Column("SELECT apparatetyp || ' ' || apparatehersteller FROM t_telefon_apparate ORDER BY 1"))
     End Sub
 
     <Fact>
@@ -336,10 +359,14 @@ Public Class DialogTests
                              Fill(f, "tbTyp", "openstage 40", "tbHersteller", "X")
                              Press(f, "cmdAddApparat")
                              Dim grid = Find(Of DataGridView)(f, "dgApparate")
+                             ClickCell(grid, RowOf(grid, "colATypID", "OpenStage 40"), "colAHersteller")
                              ClickCell(grid, RowOf(grid, "colATypID", "OpenStage 40"), "colDelApparat")
-                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
+                             SetCell(grid, RowOf(grid, "colATypID", "OpenStage 60"), "colATyp", "OpenStage 40")
+                             Press(f, "cmdSave")
+                         End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
         Open("pbApparateEdit")
-        Assert.Equal({"Felder müssen ausgefüllt sein!", "Hersteller darf keine Sonderzeichen beinhalten!", "Eintrag(Typ) schon vorhanden", "Der Apparat ist noch einer Klappe zugeordnet!"}, m_Dialogs.Messages)
+        Assert.Equal({"Felder müssen ausgefüllt sein!", "Hersteller darf keine Sonderzeichen beinhalten!", "Eintrag(Typ) schon vorhanden", "Der Apparat ist noch einer Klappe zugeordnet!",
+                      "Eintrag(Typ) schon vorhanden", "Ein Fehler ist beim Speichern aufgetreten!"}, m_Dialogs.Messages)
         Assert.Equal(2L, Db.Scalar("SELECT count(*) FROM t_telefon_apparate"))
     End Sub
 
@@ -401,6 +428,8 @@ Public Class DialogTests
 
     <Fact>
     Public Sub LookupValuesAreAddedChangedAndDeleted()
+        ' Rows of another lookup type keep their own labels.
+        Db.Execute("INSERT INTO wi_lookup VALUES ('Schloss', 'Z1', 'Schloss 1'), ('Schloss', 'S1', 'Schloss S1')")
         Using form As Form = TorterioHost.Program.CreateLookupForm("Zylinder")
             form.Show()
             Pump()
@@ -409,17 +438,26 @@ Public Class DialogTests
             Press(form, "cmdAddLookup")
             Fill(form, "tbLookupShort", "Z1", "tbLookupLong", "Zylinder 1")
             Press(form, "cmdAddLookup")
+            m_Dialogs.Answer(DialogResult.OK)
+            Fill(form, "tbLookupShort", "S1", "tbLookupLong", "Schloss S1")
+            Press(form, "cmdAddLookup")
             Dim grid = Find(Of DataGridView)(form, "dgLookup")
-            SetCell(grid, RowOf(grid, "colWiShort", "Z1"), "colWiLong", "Zylinder eins")
+            SetCell(grid, RowOf(grid, "colWiShort", "Z1"), "colWiShort", "Z8")
+            SetCell(grid, RowOf(grid, "colWiShort", "Z8"), "colWiLong", "Zylinder acht")
             Press(form, "cmdSave")
+            SetCell(grid, RowOf(grid, "colWiShort", "Z8"), "colWiShort", "Z9")
+            Press(form, "cmdSave")
+            ' An unsaved edit of the label does not change which row is deleted.
+            SetCell(grid, RowOf(grid, "colWiShort", "Z2"), "colWiShort", "Z5")
             m_Dialogs.Answer(DialogResult.Yes)
-            ClickCell(grid, RowOf(grid, "colWiShort", "Z2"), "colDelLookup")
+            ClickCell(grid, RowOf(grid, "colWiShort", "Z5"), "colDelLookup")
             Press(form, "cmdExit")
             Pump()
             Assert.False(form.Visible)
         End Using
-        Assert.Equal({"Speicherung erfolgreich", "Eintrag schon vorhanden", "Wollen Sie den Lookupwert wirklich löschen?"}, m_Dialogs.Messages)
-        Assert.Equal({"Zylinder Z1 Zylinder eins", "Zylinder Z3 Zylinder 3"}, Column("SELECT type || ' ' || short || ' ' || long FROM wi_lookup ORDER BY short"))
+        Assert.Equal({"Speicherung erfolgreich", "Eintrag schon vorhanden", "Speicherung erfolgreich", "Wollen Sie den Lookupwert wirklich löschen?"}, m_Dialogs.Messages)
+        Assert.Equal({"Schloss S1 Schloss S1", "Schloss Z1 Schloss 1", "Zylinder S1 Schloss S1", "Zylinder Z3 Zylinder 3", "Zylinder Z9 Zylinder acht"},
+                     Column("SELECT type || ' ' || short || ' ' || long FROM wi_lookup ORDER BY type, short"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
