@@ -125,7 +125,7 @@ Public Class ReportUebersicht
                         ' Only one filter applies, in this order: door number, then room book
                         ' number, then distributor door number. Later fields are ignored when an
                         ' earlier one is filled.
-                        If tbTuerschildnummer.Text <> "" Then
+                        If Trim(tbTuerschildnummer.Text) <> "" Then
                             sql += " select distinct VT.vert_rbnrverteiler,VT.vert_rbnr,VT.vert_kabel ,VT.bemerkung,VT.vert_insert,VT.vert_verteilernr,TEL.klappe,TEL.klappenbezeichnung,TEL.Paar1,c.raumbuchnummer, c.tuersnr as tuersnrEnd, d.tuersnr "
                             sql += " from t_umnt_verteiler as VT LEFT JOIN  t_telefon TEL "
                             sql += " on (VT.vert_kabel=TEL.verteilerkabel1 and  VT.vert_verteilernr = TEL.verteilernr and VT.anlageid=TEL.anlageid) "
@@ -137,7 +137,7 @@ Public Class ReportUebersicht
                             sql += " where VT.vert_insert='1'  and VT.anlageid=" & m_AnlageId & " and d.rkv_id like (" & rkvids & ") and c.tuersnr='" & tbTuerschildnummer.Text.Replace("'", "''") & "'"
                             sql += " order by c.tuersnr,VT.vert_rbnr"
 
-                        ElseIf tbRaumbuchnummer.Text <> "" Then
+                        ElseIf Trim(tbRaumbuchnummer.Text) <> "" Then
 
                             sql += " select distinct VT.vert_rbnrverteiler,VT.vert_rbnr,VT.vert_kabel ,VT.bemerkung,VT.vert_insert,VT.vert_verteilernr,TEL.klappe,TEL.klappenbezeichnung,TEL.Paar1,c.raumbuchnummer, c.tuersnr as tuersnrEnd,  d.tuersnr "
                             sql += " from t_umnt_verteiler as VT LEFT JOIN  t_telefon TEL "
@@ -273,6 +273,8 @@ Public Class ReportUebersicht
             Me.repView.RefreshReport()
         Catch ex As Exception
             LogHandler.ShowError(GetType(ReportUebersicht), "Fehler beim Laden des Berichts!", ex)
+        Finally
+            m_DataSource.CloseConnection()
         End Try
     End Sub
 

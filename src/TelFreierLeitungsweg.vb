@@ -60,11 +60,11 @@ Public Class TelFreierLeitungsweg
             m_datasource.CloseConnection()
 
         Catch ex As Exception
-
+            MsgBox("Fehler beim Laden der Verteiler.", MsgBoxStyle.Critical)
         Finally
             If m_datasource IsNot Nothing Then
-                ' The connection is closed here even when the query throws. The exception itself
-                ' is discarded and the combo keeps its old items.
+                ' The connection is closed here even when the query throws; the combo keeps its
+                ' old items.
                 m_datasource.CloseConnection()
             End If
 
@@ -103,7 +103,7 @@ Public Class TelFreierLeitungsweg
             m_datasource.CloseConnection()
 
         Catch ex As Exception
-
+            MsgBox("Fehler beim Laden der Kabel.", MsgBoxStyle.Critical)
         Finally
             If m_datasource IsNot Nothing Then
                 m_datasource.CloseConnection()
@@ -166,7 +166,7 @@ Public Class TelFreierLeitungsweg
                     Case DataRowState.Modified
                         'Nun die Verteilerdaten Speichern
                         Dim sqlstr As String
-                        sqlstr = "update t_umnt_verteiler set bemerkung='" & SqlText(datesrow("bemerkung")) & "' where vert_rbnrverteiler = '" & SqlText(datesrow("vert_rbnrverteiler")) & "' and vert_verteilernr='" & SqlText(datesrow("vert_verteilernr")) & "' and vert_kabel='" & SqlText(datesrow("vert_kabel")) & "'"
+                        sqlstr = "update t_umnt_verteiler set bemerkung='" & SqlText(datesrow("bemerkung")) & "' where vert_rbnrverteiler = '" & SqlText(datesrow("vert_rbnrverteiler")) & "' and vert_verteilernr='" & SqlText(datesrow("vert_verteilernr")) & "' and vert_kabel='" & SqlText(datesrow("vert_kabel")) & "' and anlageid=" & m_AnlageId
                         Dim sqlcmd As Common.DbCommand = m_datasource.Connection.CreateCommand
                         sqlcmd.CommandText = sqlstr
                         sqlcmd.ExecuteNonQuery()
@@ -339,8 +339,9 @@ Public Class TelFreierLeitungsweg
     End Sub
 
     Private Sub cmdAbbruch_Click(sender As Object, e As EventArgs) Handles cmdAbbruch.Click
-        ' This reverts all unsaved grid edits to the state of the last load.
-        m_datatable.RejectChanges()
+        ' This reverts all unsaved grid edits to the state of the last load; before any search
+        ' there is nothing to revert.
+        If m_datatable IsNot Nothing Then m_datatable.RejectChanges()
         Me.cmdSave.Enabled = False
 
     End Sub

@@ -8,8 +8,8 @@ Public Class TelImpExp
     Private m_SecPolicy As DRARALIOSecurityPolicy
     Private m_AnlageId As Int32
     ''' <summary>
-    ''' Late-bound Excel object shared by both imports. It is a field so the EQU import can quit
-    ''' Excel after its Try block.
+    ''' Late-bound Excel object shared by both imports. It is a field so both imports can quit
+    ''' Excel after their Try block.
     ''' </summary>
     Private Exl = Nothing
     ''' <summary>
@@ -169,6 +169,11 @@ Public Class TelImpExp
             If Not m_datasource Is Nothing Then
                 m_datasource.CloseConnection()
             End If
+            ' Excel is quit also after wrong headings or an error.
+            If Not Exl Is Nothing Then
+                Exl.Quit()
+                Exl = Nothing
+            End If
         End Try
         Dim frm As New FImpReport
         frm.txtRep.Text = sb.ToString
@@ -225,10 +230,10 @@ Public Class TelImpExp
                         Dim ht As New Hashtable
                         sb.AppendLine("Beginne Import...")
                         For Each dr As DataRow In dt.Rows
-                            ' Hashtable lookups are case-sensitive, and imported EQUs are lowered.
-                            ' A stored value therefore only matches its lowered form.
-                            If Not ht.ContainsKey(dr("an_equ")) Then
-                                ht.Add(dr("an_equ"), Nothing)
+                            ' Hashtable lookups are case-sensitive, and imported EQUs are lowered,
+                            ' so stored values are lowered too.
+                            If Not ht.ContainsKey(dr("an_equ").ToString.ToLower) Then
+                                ht.Add(dr("an_equ").ToString.ToLower, Nothing)
                             Else
                                 sb.AppendLine("Inkonsistenz in der Tabelle T_TELEFON_ANLAGE --> mehrfacher EQU (" & dr("an_equ") & ") AnlageId=" & m_AnlageId)
                             End If
@@ -242,8 +247,8 @@ Public Class TelImpExp
                             'Leerspalten entfernen!
                             buf = Trim(buf).ToLower
                             If buf <> String.Empty Then
-                                ' ht is not updated after an insert, so an EQU that appears twice
-                                ' in the sheet is inserted twice.
+                                ' ht takes each inserted EQU, so one that appears twice in the
+                                ' sheet is inserted once.
                                 If Not ht.ContainsKey(buf) Then
                                     dbcmd.CommandText = "INSERT INTO T_TELEFON_ANLAGE (an_equ,an_da,an_type,anlageid) VALUES (@equ,@da,@typ,@anlid)"
                                     ' The command is reused for every row. Without Clear the
@@ -254,6 +259,7 @@ Public Class TelImpExp
                                     dbcmd.Parameters.Add(m_datasource.GetNewParameter("typ", Exl.ActiveSheet.Cells(i, 3).value))
                                     dbcmd.Parameters.Add(m_datasource.GetNewParameter("anlid", m_AnlageId))
                                     dbcmd.ExecuteNonQuery()
+                                    ht.Add(buf, Nothing)
                                 Else
                                     sb.AppendLine("EQU (" & buf & ") ist bereits vorhanden und wird nicht mehr importiert!")
                                 End If

@@ -375,7 +375,11 @@ Public Class DialogTests
         Dim cables As String() = Nothing
         Dim found As Integer
         Dim reverted As String = Nothing
+        ' Another installation's entry with the same keys keeps its remark.
+        Db.Execute("INSERT INTO t_umnt_verteiler (anlageid, lieg_id, vert_verteilernr, vert_kabel, vert_rbnrverteiler, bemerkung) VALUES (2, '000014-002', 'V1', 'K3', 'RB-102', 'Süd')")
         m_Dialogs.Dialog(Sub(f)
+                             ' Cancel before any search changes nothing.
+                             Press(f, "cmdAbbruch")
                              Find(Of ComboBox)(f, "cbVertnr").SelectedValue = "V1"
                              Dim combo = Find(Of ComboBox)(f, "cbVertkabel")
                              cables = combo.Items.Cast(Of Object)().Select(Function(i) combo.GetItemText(i)).ToArray()
@@ -398,7 +402,7 @@ Public Class DialogTests
         Assert.Equal(1, found)
         Assert.Equal("", reverted)
         Assert.Equal({"Speicherung erfolgreich."}, m_Dialogs.Messages)
-        Assert.Equal({"frei"}, Column("SELECT bemerkung FROM t_umnt_verteiler WHERE vert_kabel = 'K3'"))
+        Assert.Equal({"frei", "Süd"}, Column("SELECT bemerkung FROM t_umnt_verteiler WHERE vert_kabel = 'K3' ORDER BY anlageid"))
         Assert.Equal({"11 40 100 TYP2"}, Column("SELECT paar1 || ' ' || klappe || ' ' || hauptnummer || ' ' || inserttyp FROM t_telefon WHERE verteilerkabel1 = 'K3'"))
         Assert.EndsWith("#TelFrLtgweg", PlugInManager.LastHelpTopic)
     End Sub

@@ -60,12 +60,15 @@ Public Class ImportTests
                                  Click(Find(Of LinkLabel)(f, "LinkLabel2"))
                              End Sub, 1)
         Assert.Contains("EQU (a1b2c3d4) ist bereits vorhanden und wird nicht mehr importiert!", reports.Single())
+        ' An EQU that the sheet holds twice is imported once.
+        Assert.Contains("EQU (neu12345) ist bereits vorhanden und wird nicht mehr importiert!", reports.Single())
         Assert.Equal({"a1b2c3d4 12 TLA", "a1b2c3d5 13 TLA", "neu12345 40 TLA", "neu67890 41 SLMA", "x9y8z7w6 20 SLMA"},
                      Db.Query("SELECT an_equ || ' ' || an_da || ' ' || an_type FROM t_telefon_anlage WHERE anlageid = 1 ORDER BY an_equ").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
     End Sub
 
     <Fact>
     Public Sub MissingFileAndWrongHeadingsAreRefused()
+        Dim running As Integer = Global.Excel.Application.Running
         m_Dialogs.Dialog(Sub(f)
                              Find(Of TextBox)(f, "tbImportVerteiler").Text = DataFile("Fehlt.xls")
                              Click(Find(Of LinkLabel)(f, "LinkLabel1"))
@@ -76,6 +79,8 @@ Public Class ImportTests
                          End Sub).Answer(DialogResult.OK).Answer(DialogResult.OK).Answer(DialogResult.OK)
         Find(Of Button)(m_Form, "cmdImpExp").PerformClick()
         Assert.Equal({"Die angegebene Datei exsistiert nicht!", "Ungültiger Dateninhalt!", "Ungültiger Dateninhalt!"}, m_Dialogs.Messages)
+        ' Each Excel that a refused import started is quit.
+        Assert.Equal(running, Global.Excel.Application.Running)
         Assert.Equal(4L, Db.Scalar("SELECT count(*) FROM t_umnt_verteiler"))
         Assert.Equal(3L, Db.Scalar("SELECT count(*) FROM t_telefon_anlage"))
     End Sub

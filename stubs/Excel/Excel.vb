@@ -11,6 +11,13 @@ Public Class Application
     Private ReadOnly m_Workbooks As New Workbooks(Me)
     Private m_Window As Form
 
+    ''' <summary>How many instances run, each from its start until Quit, as Excel's processes do.</summary>
+    Public Shared Property Running As Integer
+
+    Public Sub New()
+        Running += 1
+    End Sub
+
     Public Property ActiveWorkbook As Workbook
 
     Public ReadOnly Property ActiveSheet As Worksheet
@@ -64,6 +71,7 @@ Public Class Application
     End Sub
 
     Public Sub Quit()
+        Running -= 1
         If m_Window IsNot Nothing Then m_Window.Close()
         m_Window = Nothing
     End Sub
