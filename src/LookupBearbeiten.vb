@@ -35,7 +35,7 @@ Public Class LookupBearbeiten
         Return value.Replace("'", "''")
     End Function
 
-    Private Sub SMZylinder_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub LookupBearbeiten_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lbLookupType.Text = m_WiType
 
         load_lookup()
@@ -48,11 +48,11 @@ Public Class LookupBearbeiten
             m_datasource.OpenConnection()
             ' short_alt keeps the short label as loaded, so a later update can still find the row
             ' after short was edited in the grid.
-            Dim TEDbl As DataTable = m_datasource.RunQuery("select type,short,long,short as short_alt from wi_lookup where type='" & SqlText(m_WiType) & "'")
+            Dim dt As DataTable = m_datasource.RunQuery("select type,short,long,short as short_alt from wi_lookup where type='" & SqlText(m_WiType) & "'")
 
-            m_LookupDatatable = TEDbl
+            m_LookupDatatable = dt
 
-            dgLookup.DataSource = TEDbl
+            dgLookup.DataSource = dt
 
             m_datasource.CloseConnection()
 

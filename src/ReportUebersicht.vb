@@ -46,7 +46,7 @@ Public Class ReportUebersicht
         m_InitialReport = InitialReport
     End Sub
 
-    Private Sub Report_ueberischt_onload(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ReportUebersicht_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dict As New Dictionary(Of String, String)
 
         ' A passed DataTable switches the window to a single report, the free line path, which
@@ -222,20 +222,20 @@ Public Class ReportUebersicht
 
                         ' Rows(0) expects the person to exist in t_fms_person. Otherwise the Catch
                         ' shows the error dialog.
-                        Dim dimsuser As DataRow = m_DataSource.RunQuery(sqlFmsuser).Rows(0)
+                        Dim fmsuser As DataRow = m_DataSource.RunQuery(sqlFmsuser).Rows(0)
                         paramlist.Add(New ReportParameter("pnr", m_pnr))
 
-                        paramlist.Add(New ReportParameter("vorname", dimsuser("vnam").ToString))
-                        paramlist.Add(New ReportParameter("nachname", dimsuser("fnam").ToString))
-                        paramlist.Add(New ReportParameter("abteilung", dimsuser("dstnrk").ToString))
+                        paramlist.Add(New ReportParameter("vorname", fmsuser("vnam").ToString))
+                        paramlist.Add(New ReportParameter("nachname", fmsuser("fnam").ToString))
+                        paramlist.Add(New ReportParameter("abteilung", fmsuser("dstnrk").ToString))
                         paramlist.Add(New ReportParameter("abteilungipa", m_abtipa))
 
-                        Dim sqltlefuser As String
+                        Dim sqltelefonuser As String
                         ' pnr is parsed as a Long and written back invariantly, so it goes into
                         ' the SQL unquoted. For example, "00123" becomes 123. A non-numeric pnr
                         ' throws a FormatException.
-                        sqltlefuser = "select * from ixtelefonbuch where pnr=" & Long.Parse(m_pnr, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
-                        Dim telefon As DataRow = m_DataSource.RunQuery(sqltlefuser).Rows(0)
+                        sqltelefonuser = "select * from ixtelefonbuch where pnr=" & Long.Parse(m_pnr, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
+                        Dim telefon As DataRow = m_DataSource.RunQuery(sqltelefonuser).Rows(0)
 
                         paramlist.Add(New ReportParameter("hauptanschlussnummer", telefon("hauptnummer").ToString))
                         paramlist.Add(New ReportParameter("klappennummer", telefon("klappe").ToString))
@@ -344,10 +344,10 @@ Public Class ReportUebersicht
             ' Row 1 holds the headings, so data starts in row 2. Column 1 is column A.
             Dim excelRowoffset As Integer = 2
 
-            Dim excelColOset As Integer = 1
+            Dim excelColOffset As Integer = 1
 
             Dim rowindex As Integer = excelRowoffset
-            Dim colindex As Integer = excelColOset
+            Dim colindex As Integer = excelColOffset
 
             Dim x As Array
             Dim sql As String
@@ -370,7 +370,7 @@ Public Class ReportUebersicht
             For Each datarow As DataRow In dt.Rows
 
 
-                colindex = excelColOset
+                colindex = excelColOffset
                 x(rowindex, colindex) = datarow("equ")
 
                 colindex = colindex + 1

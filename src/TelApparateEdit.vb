@@ -57,9 +57,9 @@ Public Class TelApparateEdit
                             m_datasource.OpenConnection()
                             Dim cmd As DbCommand = _
                                           m_datasource.Connection.CreateCommand
-                            Dim insertcmd As String = "delete from t_telefon_apparate where apparatetyp='" + _
+                            Dim deletecmd As String = "delete from t_telefon_apparate where apparatetyp='" + _
                                                       row.Cells("colATypID").Value.ToString.Replace("'", "''") + "'"
-                            cmd.CommandText = insertcmd
+                            cmd.CommandText = deletecmd
                             cmd.ExecuteNonQuery()
 
                             ' Removing the bound row marks its DataRow as Deleted; cmdSave ignores
@@ -145,7 +145,7 @@ Public Class TelApparateEdit
                         'nichts checken
                     Case DataRowState.Modified
                         'own sql copy
-                        Dim cmdAddString As String = cmdString
+                        Dim cmdUpdateString As String = cmdString
                        
                         If Trim(index_row("apparatetyp").ToString) = "" OrElse Trim(index_row("apparatehersteller").ToString) = "" Then
                             MsgBox("Typ/Hersteller muß ausgefüllt werden", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
@@ -158,17 +158,17 @@ Public Class TelApparateEdit
                                     If Trim(index_row("apparatetyp").ToString) <> "" Then
                                         If Trim(index_row("apparatehersteller").ToString) <> "" Then
                                             'daten ersetzen @apparatetyp/@apparatehersteller
-                                            cmdAddString = cmdAddString.Replace("@apparatetyp", index_row("apparatetyp").ToString.Replace("'", "''"))
-                                            cmdAddString = cmdAddString.Replace("@apparatehersteller", index_row("apparatehersteller").ToString.Replace("'", "''"))
+                                            cmdUpdateString = cmdUpdateString.Replace("@apparatetyp", index_row("apparatetyp").ToString.Replace("'", "''"))
+                                            cmdUpdateString = cmdUpdateString.Replace("@apparatehersteller", index_row("apparatehersteller").ToString.Replace("'", "''"))
                                             ' The where clause uses the loaded key, so a renamed
                                             ' type still matches its stored row.
-                                            cmdAddString = cmdAddString.Replace("@save_alt", index_row("apparatetyp_alt").ToString.Replace("'", "''"))
+                                            cmdUpdateString = cmdUpdateString.Replace("@save_alt", index_row("apparatetyp_alt").ToString.Replace("'", "''"))
                                             ' A new type that another row already has is refused.
                                             If m_datasource.RunQuery("select count(apparatetyp) as cnt from t_telefon_apparate where apparatetyp='" & index_row("apparatetyp").ToString.Replace("'", "''") & "' and apparatetyp<>'" & index_row("apparatetyp_alt").ToString.Replace("'", "''") & "'").Rows(0)("cnt") > 0 Then
                                                 MsgBox("Eintrag(Typ) schon vorhanden", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
                                                 bEingabeOK = False
                                             Else
-                                                cmd.CommandText = cmdAddString
+                                                cmd.CommandText = cmdUpdateString
                                                 cmd.ExecuteNonQuery()
                                                 ' The saved type is the key of the next update.
                                                 index_row("apparatetyp_alt") = index_row("apparatetyp")

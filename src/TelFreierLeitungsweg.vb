@@ -161,18 +161,18 @@ Public Class TelFreierLeitungsweg
 
             ' Only Modified rows are written. The grid allows no adding or deleting, so other row
             ' states do not arise from the user.
-            For Each datesrow As DataRow In m_datatable.Rows
-                Select Case datesrow.RowState
+            For Each row As DataRow In m_datatable.Rows
+                Select Case row.RowState
                     Case DataRowState.Modified
                         'Nun die Verteilerdaten Speichern
                         Dim sqlstr As String
-                        sqlstr = "update t_umnt_verteiler set bemerkung='" & SqlText(datesrow("bemerkung")) & "' where vert_rbnrverteiler = '" & SqlText(datesrow("vert_rbnrverteiler")) & "' and vert_verteilernr='" & SqlText(datesrow("vert_verteilernr")) & "' and vert_kabel='" & SqlText(datesrow("vert_kabel")) & "' and anlageid=" & m_AnlageId
+                        sqlstr = "update t_umnt_verteiler set bemerkung='" & SqlText(row("bemerkung")) & "' where vert_rbnrverteiler = '" & SqlText(row("vert_rbnrverteiler")) & "' and vert_verteilernr='" & SqlText(row("vert_verteilernr")) & "' and vert_kabel='" & SqlText(row("vert_kabel")) & "' and anlageid=" & m_AnlageId
                         Dim sqlcmd As Common.DbCommand = m_datasource.Connection.CreateCommand
                         sqlcmd.CommandText = sqlstr
                         sqlcmd.ExecuteNonQuery()
 
                         Dim datatable As DataTable
-                        Dim SqlStr1 As String = "select paar1 from t_telefon where verteilernr='" & SqlText(datesrow("vert_verteilernr")) & "' and verteilerkabel1='" & SqlText(datesrow("vert_kabel")) & "' and anlageid=" & m_AnlageId
+                        Dim SqlStr1 As String = "select paar1 from t_telefon where verteilernr='" & SqlText(row("vert_verteilernr")) & "' and verteilerkabel1='" & SqlText(row("vert_kabel")) & "' and anlageid=" & m_AnlageId
                         ' The t_telefon lookup decides between update and insert. The update then
                         ' changes every t_telefon row with this distributor, cable and system.
                         datatable = m_datasource.RunQuery(SqlStr1)
@@ -184,7 +184,7 @@ Public Class TelFreierLeitungsweg
 
                             sqlcmd1 = m_datasource.Connection.CreateCommand
 
-                            sqlstrUpdate = "update t_telefon set paar1='" & SqlText(datesrow("paar1")) & "',klappe='" & SqlText(datesrow("klappe")) & "',hauptnummer='" & SqlText(datesrow("hauptnummer")) & "',inserttyp='" & SqlText(datesrow("vert_inserttyp")) & "' where verteilernr = '" & SqlText(datesrow("vert_verteilernr")) & "' and verteilerkabel1='" & SqlText(datesrow("vert_kabel")) & "' and anlageid=" & m_AnlageId
+                            sqlstrUpdate = "update t_telefon set paar1='" & SqlText(row("paar1")) & "',klappe='" & SqlText(row("klappe")) & "',hauptnummer='" & SqlText(row("hauptnummer")) & "',inserttyp='" & SqlText(row("vert_inserttyp")) & "' where verteilernr = '" & SqlText(row("vert_verteilernr")) & "' and verteilerkabel1='" & SqlText(row("vert_kabel")) & "' and anlageid=" & m_AnlageId
                             sqlcmd1.CommandText = sqlstrUpdate
                             sqlcmd1.ExecuteNonQuery()
                         Else
@@ -194,7 +194,7 @@ Public Class TelFreierLeitungsweg
                             SqlCmd2 = m_datasource.Connection.CreateCommand
                             Dim SqlStr2 As String
 
-                            SqlStr2 = "insert into t_telefon(verteilernr,verteilerkabel1,paar1,klappe,hauptnummer,anlageid,inserttyp)values('" & SqlText(datesrow("vert_verteilernr")) & "','" & SqlText(datesrow("vert_kabel")) & "','" & SqlText(datesrow("paar1")) & "','" & SqlText(datesrow("klappe")) & "','" & SqlText(datesrow("hauptnummer")) & "'," & m_AnlageId & ",'" & SqlText(datesrow("vert_inserttyp")) & "')"
+                            SqlStr2 = "insert into t_telefon(verteilernr,verteilerkabel1,paar1,klappe,hauptnummer,anlageid,inserttyp)values('" & SqlText(row("vert_verteilernr")) & "','" & SqlText(row("vert_kabel")) & "','" & SqlText(row("paar1")) & "','" & SqlText(row("klappe")) & "','" & SqlText(row("hauptnummer")) & "'," & m_AnlageId & ",'" & SqlText(row("vert_inserttyp")) & "')"
                             SqlCmd2.CommandText = SqlStr2
                             SqlCmd2.ExecuteNonQuery()
                         End If

@@ -77,7 +77,7 @@ Partial Public Class TelMain
 
 
    End Function
-   Private Sub FilllAnlagenDaten(dr As DataRow)
+   Private Sub FillAnlagenDaten(dr As DataRow)
       Try
          ' FillEQUCombo must run first, because FillEQUGanzCombo filters on cbEqu's selection.
          FillEQUCombo()
@@ -278,7 +278,7 @@ Partial Public Class TelMain
    Private Sub cbEqu_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbEqu.SelectedIndexChanged
       FillEQUGanzCombo()
    End Sub
-   Private Sub cbVerteilerkabel_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbVerteilerkabel.SelectionChangeCommitted
+   Private Sub cbVerteilerkabel_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbVerteilerkabel.SelectionChangeCommitted
       FillInsertCombo()
       FillInsertTypeCombo()
       GetRBNREndstelle()
@@ -377,7 +377,7 @@ Partial Public Class TelMain
          FillVerteilerCombo()
          cbVerteilerNr.SelectedValue = verteiler
          cbVerteilerkabel.SelectedValue = kabel
-         cbVerteilerkabel_SelectedIndexChanged(cbVerteilerkabel, EventArgs.Empty)
+         cbVerteilerkabel_SelectionChangeCommitted(cbVerteilerkabel, EventArgs.Empty)
          cbInsert.SelectedValue = insert
          cbInsertType.SelectedValue = insertTyp
       End If

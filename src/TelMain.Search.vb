@@ -8,7 +8,7 @@ Partial Public Class TelMain
     Inherits AbstractPlugInUC
 
 
-    Private Sub tbKlappe_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbKlappe.KeyPress
+    Private Sub tbKlappe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbKlappe.KeyPress
         ' Enter in the extension box starts the search; Handled keeps the carriage return out of
         ' the box.
         If e.KeyChar = vbCr Then
@@ -245,7 +245,7 @@ Partial Public Class TelMain
                 ' frame, and the insert and insert-type lists filled in FillArbeitsplatzdaten are
                 ' keyed on that selection.
                 FillVerkabelungDaten(dr)
-                FilllAnlagenDaten(dr)
+                FillAnlagenDaten(dr)
                 FillArbeitsplatzdaten(dr)
             End If
             ' With a personnel number all five panels are shown. Without one, a general room shows

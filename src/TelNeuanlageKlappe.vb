@@ -53,11 +53,11 @@ Public Class TelNeuanlageKlappe
                                         & tbKlappenbez.Text.Replace("'", "''") & "' and hauptnummer='" & tbHauptnr.Text.Replace("'", "''") & "' and anlageid=" & Me.m_AnlageId
                                     If m_datasource.RunQuery(command).Rows.Count > 0 Then
                                         If MsgBox("Klappenbezeichnung ist bereits vorhanden wollen Sie die Klappe trotzdem erstellen", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                            saveInto_ixtelefonbuch()
+                                            saveInto_t_telefon()
 
                                         End If
                                     Else
-                                        saveInto_ixtelefonbuch()
+                                        saveInto_t_telefon()
                                     End If
 
 
@@ -88,7 +88,7 @@ Public Class TelNeuanlageKlappe
         Me.Close()
 
     End Sub
-    Private Sub saveInto_ixtelefonbuch()
+    Private Sub saveInto_t_telefon()
         Try
             'neu Updatet zu insert
             Dim command As System.Data.Common.DbCommand = m_datasource.Connection.CreateCommand

@@ -27,7 +27,7 @@ Public Class TelPersAndereKlappe
 
     End Sub
 
-    Private Sub TelPerAnderKlappe_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub TelPersAndereKlappe_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ' No space before the bracket, e.g. "A B(42)".
         lbPerson.Text = m_aktuellePer & "(" & m_aktuellePnr & ")"

@@ -91,8 +91,8 @@ Public Class TelPersonKlappeZuordnen
                         ' the connection.
                         If MsgBox("Person ist bereits einer Klappe zugewiesen? Wollen Sie die Alte Zuweisung löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
                             DC = m_datasource.Connection.CreateCommand
-                            Dim sqldel As String = "update ixTelefonbuch set klappe='" & SqlText(m_aktuelleKlappe) & "', hauptnummer='" & SqlText(m_aktuelleHauptNr) & "',anlageid=" & m_AnlageId & " where pnr='" & SqlText(Replace(tbPerson.Tag, ";", "")) & "'"
-                            DC.CommandText = sqldel
+                            Dim sqlupdate As String = "update ixTelefonbuch set klappe='" & SqlText(m_aktuelleKlappe) & "', hauptnummer='" & SqlText(m_aktuelleHauptNr) & "',anlageid=" & m_AnlageId & " where pnr='" & SqlText(Replace(tbPerson.Tag, ";", "")) & "'"
+                            DC.CommandText = sqlupdate
                             DC.ExecuteNonQuery()
                             MsgBox("Neue Zuordnung gespeichert", MsgBoxStyle.Information)
                             ' Setting DialogResult closes the modal dialog.

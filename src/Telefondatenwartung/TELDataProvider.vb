@@ -138,7 +138,7 @@ Public Class TELDataProvider
                 ' rows of the same room add only a cable property, whose name carries the running
                 ' count so the dictionary keys stay unique.
                 If oldObjectKey <> ObjectKey Then
-                    PubishReverse(vals, oldObjectKey)
+                    PublishReverse(vals, oldObjectKey)
                     vals = New Dictionary(Of String, TORTERIO.PropertyValue)
                     count = 1
                     prop = New PropertyValue("TELVertRBNR", R.Item("RBNR_Vert").ToString, "Verteiler Raumbuchnummer", Category, "", GetType(String).FullName)
@@ -159,7 +159,7 @@ Public Class TELDataProvider
                 oldObjectKey = ObjectKey
 
             Next
-            PubishReverse(vals, ObjectKey)
+            PublishReverse(vals, ObjectKey)
             ' Sent only after at least one room was published.
             m_PManager.PublishInformation("Eigenschaftenfärbung", "FLMan", Nothing, Nothing)
         End If
@@ -169,7 +169,7 @@ Public Class TELDataProvider
 
     End Function
 
-    Private Sub PubishReverse(vals As Dictionary(Of String, TORTERIO.PropertyValue), Key As String)
+    Private Sub PublishReverse(vals As Dictionary(Of String, TORTERIO.PropertyValue), Key As String)
         Dim lst As New List(Of PropertyValue)
         For Each val As PropertyValue In vals.Values
             lst.Add(val)
