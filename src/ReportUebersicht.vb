@@ -334,12 +334,9 @@ Public Class ReportUebersicht
             xlapp = CreateObject("Excel.Application")
             xlapp.Visible = True
             xlapp.Workbooks.Add
-            Dim xlsheet As Object = xlapp.Workbooks(1)
 
             Dim sheet As Object
             sheet = xlapp.Worksheets(1)
-
-            Dim myRange As Object = sheet.Range("A1")
 
             ' Row 1 holds the headings, so data starts in row 2. Column 1 is column A.
             Dim excelRowoffset As Integer = 2

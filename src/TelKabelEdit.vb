@@ -127,7 +127,7 @@ Public Class TelKabelEdit
     Private Sub dgKabel_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgKabel.CellContentClick
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
             'Klick in die htelstelle
-            Dim row As DataGridViewRow = CType(Me.dgKabel.Rows(e.RowIndex), DataGridViewRow)
+            Dim row As DataGridViewRow = Me.dgKabel.Rows(e.RowIndex)
 
 
             If Me.dgKabel.Columns(e.ColumnIndex).Name = Me.colDelKabel.Name Then

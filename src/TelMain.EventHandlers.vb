@@ -116,7 +116,6 @@ Partial Public Class TelMain
 
     Private Sub llbFreierLeitungsweg_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbFreierLeitungsweg.LinkClicked
         Dim freierLeitungsweg As New TelFreierLeitungsweg(Me.m_datasource, Me.m_AnlageId)
-        Dim frm As New System.Windows.Forms.Form
         freierLeitungsweg.Icon = System.Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
         freierLeitungsweg.Text = "freier Leitungsweg ..."
         freierLeitungsweg.StartPosition = FormStartPosition.CenterParent
@@ -290,7 +289,6 @@ Partial Public Class TelMain
     Private Sub cmdImpExp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdImpExp.Click
         'Instanzieren 
         Dim importexport As New TelImpExp(Me.m_datasource, Me.m_AnlageId)
-        Dim frm As New System.Windows.Forms.Form
         'Startposition und Icon festlegen
         importexport.StartPosition = FormStartPosition.CenterParent
         importexport.Icon = System.Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)

@@ -325,7 +325,6 @@ Partial Public Class TelMain
    End Sub
    Private Sub pbApparateEdit_Click(sender As Object, e As EventArgs) Handles pbApparateEdit.Click
       Dim myForm As New TelApparateEdit(m_datasource)
-      Dim frmMain As New Form
       myForm.StartPosition = FormStartPosition.CenterParent
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = "Apparate bearbeiten..."
@@ -347,7 +346,6 @@ Partial Public Class TelMain
 
    Private Sub pbEquEdit_Click(sender As Object, e As EventArgs) Handles pbEquEdit.Click
       Dim myForm As New TelEquEdit(m_datasource, m_AnlageId, cbAnlagen.Text)
-      Dim frmMain As New Form
       myForm.StartPosition = FormStartPosition.CenterParent
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = "Anlage bearbeiten..."
@@ -361,7 +359,6 @@ Partial Public Class TelMain
    Private Sub pbKabelEdit_click(sender As Object, e As EventArgs) Handles pbKabelEdit.Click
       ' cbInsert must have a selection, because its SelectedValue.ToString is called directly.
       Dim myForm As New TelKabelEdit(m_datasource, cbVerteilerNr.SelectedValue, cbVerteilerkabel.SelectedValue, cbInsert.SelectedValue.ToString, m_AnlageId)
-      Dim frmMain As New Form
       myForm.StartPosition = FormStartPosition.CenterParent
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = " Kabel bearbeiten..."
@@ -387,7 +384,6 @@ Partial Public Class TelMain
 
    Private Sub pbAnlageEdit_Click(sender As Object, e As EventArgs) Handles pbAnlageEdit.Click
       Dim myForm As New telAnlagenEdit(m_datasource, cbAnlagen.SelectedValue)
-      Dim frmMain As New Form
       myForm.StartPosition = FormStartPosition.CenterParent
       myForm.Dock = DockStyle.Fill
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
@@ -518,7 +514,6 @@ Partial Public Class TelMain
    End Sub
    Private Sub llNeuanlage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbNeuanlage.LinkClicked
       Dim myForm As New TelNeuanlageKlappe(m_datasource, GetAktuelleKlappe, GetAktuelleHauptNummer, m_AnlageId, cbAnlagen.Text)
-      Dim FrmMain As New Form
       myForm.Text = "Neue Klappe anlegen ..."
       myForm.StartPosition = FormStartPosition.CenterParent
       If myForm.ShowDialog(ParentForm) = DialogResult.OK Then
@@ -534,7 +529,6 @@ Partial Public Class TelMain
 
    Private Sub llbPerson_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbPerson.LinkClicked
       Dim myForm As New TelPersonKlappeZuordnen(m_datasource, GetAktuelleKlappe, GetAktuelleHauptNummer, "vorhanden", cbAnlagen.Text, m_AnlageId, m_SecPolicy)
-      Dim frmMain As New Form
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = " Person zu einer Klappe hinzufügen ..."
       myForm.StartPosition = FormStartPosition.CenterParent
@@ -549,7 +543,6 @@ Partial Public Class TelMain
 
    Private Sub llbPersonAndKlappe_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbPersonAndKlappe.LinkClicked
       Dim myForm As New TelPersAndereKlappe(m_datasource, lbVName.Text, lbNName.Text, GetAktuellePNR, GetAktuelleHauptNummer, cbAnlagen.Text, m_AnlageId)
-      Dim frmMain As New Form
       myForm.Icon = Drawing.Icon.FromHandle(My.Resources.PlugInIcon.GetHicon)
       myForm.Text = "Person einer Klappe zuordnen ..."
       myForm.StartPosition = FormStartPosition.CenterParent

@@ -92,12 +92,10 @@ Public Class TelNeuanlageKlappe
         Try
             'neu Updatet zu insert
             Dim command As System.Data.Common.DbCommand = m_datasource.Connection.CreateCommand
-            Dim altername As Object
-            altername = "insert into t_telefon(hauptnummer,klappe,klappenbezeichnung,anlageId) values('" _
+            command.CommandText = "insert into t_telefon(hauptnummer,klappe,klappenbezeichnung,anlageId) values('" _
                 & tbHauptnr.Text.Replace("'", "''") & "','" & tbKlappe.Text.Replace("'", "''") & "','" _
                 & tbKlappenbez.Text.Replace("'", "''") _
                 & "'," & Me.m_AnlageId & ")"
-            command.CommandText = altername
 
             command.ExecuteNonQuery()
             command.Dispose()

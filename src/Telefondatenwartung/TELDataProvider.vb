@@ -65,7 +65,7 @@ Public Class TELDataProvider
                     allowedIds = allowedIds & "'" & id & "',"
                 End If
             Next
-            allowedIds = allowedIds.TrimEnd(CChar(Chr(44)))
+            allowedIds = allowedIds.TrimEnd(Chr(44))
             ' With no readable floor, nothing is queried and the rooms published earlier stay as
             ' they are.
             If allowedIds = String.Empty Then

@@ -26,11 +26,11 @@ Public Class Application
         End Get
     End Property
 
-    ''' <summary>The collection, or with an index (from 1) one workbook.</summary>
-    Public Function Workbooks(Optional ByVal index As Object = Nothing) As Object
-        If index Is Nothing Then Return m_Workbooks
-        Return m_Workbooks.Item(CInt(index))
-    End Function
+    Public ReadOnly Property Workbooks As Workbooks
+        Get
+            Return m_Workbooks
+        End Get
+    End Property
 
     Public Function Worksheets(ByVal index As Object) As Worksheet
         Return ActiveWorkbook.Sheets(index)
@@ -79,17 +79,10 @@ End Class
 
 Public Class Workbooks
     Private ReadOnly m_Application As Application
-    Private ReadOnly m_Books As New List(Of Workbook)
 
     Friend Sub New(ByVal application As Application)
         m_Application = application
     End Sub
-
-    Default Public ReadOnly Property Item(ByVal index As Integer) As Workbook
-        Get
-            Return m_Books(index - 1)
-        End Get
-    End Property
 
     Public Function Add() As Workbook
         Return Activate(New Workbook(m_Application))
@@ -119,7 +112,6 @@ Public Class Workbooks
     End Function
 
     Private Function Activate(ByVal book As Workbook) As Workbook
-        m_Books.Add(book)
         m_Application.ActiveWorkbook = book
         m_Application.ShowCells()
         Return book
