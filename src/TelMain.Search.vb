@@ -55,18 +55,18 @@ Partial Public Class TelMain
             TAKind = -1
             ' An extension search takes precedence over the free text when both are filled.
             If Trim(Me.tbKlappe.Text) <> String.Empty AndAlso sonderzeichen(tbHauptnummer.Text, "Hauptnummer") AndAlso sonderzeichen(tbKlappe.Text, "Klappe") Then
-                TAKind = 0
+                TAKind = SuchKriterium.Normal
             ElseIf Me.tbSuchText.Text <> String.Empty AndAlso sonderzeichen(tbSuchText.Text, "Sonderzeichen") Then
-                ' The list index is shifted by one onto the search kind: 0 gives 1 (personnel
-                ' number), 1 gives 2 (person), 2 gives 3 (extension label). Any other index leaves
-                ' -1, and then neither a search nor a message follows.
+                ' The list index is shifted by one onto the search kind: 0 gives PNR (personnel
+                ' number), 1 gives Person, 2 gives Klappenbezchnung (extension label). Any other
+                ' index leaves -1, and then neither a search nor a message follows.
                 Select Case cmbSuchKriterium.SelectedIndex
                     Case 0
-                        TAKind = 1
+                        TAKind = SuchKriterium.PNR
                     Case 1
-                        TAKind = 2
+                        TAKind = SuchKriterium.Person
                     Case 2
-                        TAKind = 3
+                        TAKind = SuchKriterium.Klappenbezchnung
                 End Select
             Else
                 ' Also reached when one of the sonderzeichen checks returns False.
@@ -87,16 +87,16 @@ Partial Public Class TelMain
                     ' Only the person and label searches turn * into %, e.g. "Ab*" becomes "Ab%";
                     ' personnel number and extension are used as typed.
                     Select Case TAKind
-                        Case 0
+                        Case SuchKriterium.Normal
                             RepStr = Me.tbKlappe.Text
                             sql = sql & vbNewLine & My.Resources.sqlSucheParam_Klappe
-                        Case 2
+                        Case SuchKriterium.Person
                             RepStr = Me.tbSuchText.Text.Replace("*", "%")
                             sql = sql & vbNewLine & My.Resources.sqlSucheParam_Person
-                        Case 1
+                        Case SuchKriterium.PNR
                             RepStr = Me.tbSuchText.Text
                             sql = sql & vbNewLine & My.Resources.sqlSucheParam_PNR
-                        Case 3
+                        Case SuchKriterium.Klappenbezchnung
                             RepStr = Me.tbSuchText.Text.Replace("*", "%")
                             sql = sql & vbNewLine & My.Resources.sqlSucheParam_KlappeBez
                     End Select
@@ -136,13 +136,13 @@ Partial Public Class TelMain
     End Sub
 
     Private Sub EvaluateSearch(ByVal SR As SearchResult)
-        ' Criteria 0 is the extension search; only an empty extension search offers creating a new
+        ' Normal is the extension search; only an empty extension search offers creating a new
         ' extension.
-        If SR.Result = 0 AndAlso SR.Criteria = 0 Then
+        If SR.Result = SuchErgebnis.KeinDatensatz AndAlso SR.Criteria = SuchKriterium.Normal Then
             'Kein Ergebnis
             SearchWithoutResult(True, SR)
             Exit Sub
-        ElseIf SR.Result = 0 Then
+        ElseIf SR.Result = SuchErgebnis.KeinDatensatz Then
             SearchWithoutResult(False, SR)
             Exit Sub
         End If
