@@ -385,7 +385,6 @@ Partial Public Class TelMain
             GetHersteller(dr("apparatetyp").ToString)
             Me.tbKlappenbez.Text = dr("klappenbezeichnung").ToString
             Me.tbDosenNr.Text = dr("dosennr").ToString
-            Me.tbDosenNr.Text = dr("dosennr").ToString
             Me.tbAnmerkung.Text = dr("anmerkung").ToString
             Me.cbApparateType.SelectedValue = dr("apparatetyp").ToString
             ' A type that is not in the list selects none (under Mono the list would move to its
