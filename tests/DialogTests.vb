@@ -147,19 +147,28 @@ Public Class DialogTests
                              grid.Rows(RowOf(grid, "colAnlageName", "Neue Anlage")).Selected = True
                              Dim estates = Find(Of DataGridView)(f, "dgLiegenschaft")
                              estates.Rows(RowOf(estates, "DataGridViewTextBoxColumn3", "000014-002")).Cells("colCkbox").Value = True
-                             SetCell(grid, RowOf(grid, "colAnlageName", "Neue Anlage"), "colAnlageName", "Anlage Ost")
+                             SetCell(grid, RowOf(grid, "colAnlageName", "Neue Anlage"), "colAnlageName", "Nebenstelle Ost")
                              Press(f, "cmdSave")
                              Press(f, "cmdExit")
                          End Sub).Answer(DialogResult.OK)
         Open("pbAnlageEdit")
         Assert.Equal({"Speicherung erfolgreich"}, m_Dialogs.Messages)
-        Assert.Equal({"'000014-002'"}, Column("SELECT anlagenliegids FROM t_tel_anlagen WHERE anlagename = 'Anlage Ost'"))
+        Assert.Equal({"'000014-002'"}, Column("SELECT anlagenliegids FROM t_tel_anlagen WHERE anlagename = 'Nebenstelle Ost'"))
         Dim anlagen = Find(Of ComboBox)(m_Form, "cbAnlagen")
-        Assert.Contains("Anlage Ost", anlagen.Items.Cast(Of Object)().Select(Function(i) anlagen.GetItemText(i)))
+        Assert.Contains("Nebenstelle Ost", anlagen.Items.Cast(Of Object)().Select(Function(i) anlagen.GetItemText(i)))
 
+        Dim remaining As String() = Nothing
+        Dim shown As String = Nothing
         m_Dialogs.Dialog(Sub(f)
                              Dim grid = Find(Of DataGridView)(f, "dgAnlagen")
-                             ClickCell(grid, RowOf(grid, "colAnlageName", "Anlage Ost"), "colDelAnlage")
+                             ' The middle row, made current by the user's click on its delete button.
+                             Dim middle As Integer = RowOf(grid, "colAnlageName", "Nebenstelle Ost")
+                             Assert.Equal(1, middle)
+                             grid.CurrentCell = grid.Rows(middle).Cells("colDelAnlage")
+                             ClickCell(grid, middle, "colDelAnlage")
+                             remaining = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("colAnlageName").Value.ToString()).ToArray()
+                             shown = Find(Of Label)(f, "lbAnlagename").Text & ": " & String.Join(",", Find(Of DataGridView)(f, "dgLiegenschaft").Rows.Cast(Of DataGridViewRow)() _
+                                 .Where(Function(r) CBool(r.Cells("colCkbox").Value)).Select(Function(r) r.Cells("DataGridViewTextBoxColumn3").Value))
                              ' Another name edited after the removal, as the user types it.
                              grid.CurrentCell = grid.Rows(RowOf(grid, "colAnlageName", "Zentrale")).Cells("colAnlageName")
                              grid.BeginEdit(True)
@@ -169,6 +178,8 @@ Public Class DialogTests
                          End Sub).Answer(DialogResult.Yes).Answer(DialogResult.OK)
         Open("pbAnlageEdit")
         Assert.Equal({"Wollen Sie die Anlage wirklich löschen?", "Speicherung erfolgreich"}, m_Dialogs.Messages.Skip(1))
+        Assert.Equal({"Außenstelle", "Zentrale"}, remaining)
+        Assert.Equal("Zentrale: 000014-001", shown)
         Assert.Equal({"Außenstelle", "Zentrale Nord"}, Column("SELECT anlagename FROM t_tel_anlagen ORDER BY 1"))
     End Sub
 

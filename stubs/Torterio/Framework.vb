@@ -34,6 +34,16 @@ Namespace Global.TORTERIO
             If Not e.Cancel AndAlso EndEdit() AndAlso DataSource IsNot Nothing Then BindingContext(DataSource, DataMember).EndCurrentEdit()
         End Sub
 
+        ''' <summary>
+        ''' While a bound row is removed, Mono's grid selects rows whose data has already moved up, the removed
+        ''' one among them: SelectionChanged is raised once the row is gone.
+        ''' </summary>
+        Private m_RemovingRow As Boolean
+
+        Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
+            If Not m_RemovingRow Then MyBase.OnSelectionChanged(e)
+        End Sub
+
         Private Class BoundRowCollection
             Inherits DataGridViewRowCollection
 
@@ -46,7 +56,11 @@ Namespace Global.TORTERIO
                 If item Is Nothing Then
                     MyBase.Remove(row)
                 Else
+                    Dim grid As TORTERIO_DataGridView = DirectCast(DataGridView, TORTERIO_DataGridView)
+                    grid.m_RemovingRow = True
                     item.Delete()
+                    grid.m_RemovingRow = False
+                    grid.OnSelectionChanged(EventArgs.Empty)
                 End If
             End Sub
         End Class
